@@ -25,13 +25,13 @@ Public NotInheritable Class AppConfig
         Dim archive As New ResourceArchive
         archive.Load(System.IO.Path.Combine(Application.StartupPath, StringResources.GetString(2086025351)))
 
-        Dim xml As String = System.Text.Encoding.UTF8.GetString(archive._entries(archive.IndexOfEntry(StringResources.GetString(2086025364))).Data)
+        Dim xml As String = System.Text.Encoding.UTF8.GetString(archive._entries(archive.IndexOfEntry(StringResources.GetString(2086025364))).EntryData)
         ParseSettingsXml(xml)
 
-        xml = System.Text.Encoding.UTF8.GetString(archive._entries(archive.IndexOfEntry(StringResources.GetString(2086025377))).Data)
+        xml = System.Text.Encoding.UTF8.GetString(archive._entries(archive.IndexOfEntry(StringResources.GetString(2086025377))).EntryData)
         ParseRecordsXml(xml)
 
-        xml = System.Text.Encoding.UTF8.GetString(archive._entries(archive.IndexOfEntry(StringResources.GetString(2086025394))).Data)
+        xml = System.Text.Encoding.UTF8.GetString(archive._entries(archive.IndexOfEntry(StringResources.GetString(2086025394))).EntryData)
         ' ApplyStateXml switches to the main form's thread itself when called from another thread.
         ApplyStateXml(xml)
 
@@ -253,7 +253,7 @@ Public NotInheritable Class AppConfig
             AppHost.MainForm.Invoke(New MethodInvoker(AddressOf RefreshRecordList))
             Return
         End If
-        AppHost.MainForm.RecordListView.ClearRows()
+        AppHost.MainForm.RecordListView.ClearTiles()
 
         Dim shown As Integer = 0
         For index As Integer = Records.GetUpperBound(0) To 0 Step -1
@@ -265,13 +265,13 @@ Public NotInheritable Class AppConfig
             ' Hours include whole days, so long durations do not wrap: 90000 seconds is 1 day 1
             ' hour and shows 25 hours, 0 minutes, 0 seconds.
             Dim duration As String = String.Format(StringResources.GetString(2086026332), span.Days * 24 + span.Hours, span.Minutes, span.Seconds)
-            AppHost.MainForm.RecordListView.AddRow(caption, duration, Records(index).Result, Records(index).Values)
+            AppHost.MainForm.RecordListView.AddTile(caption, duration, Records(index).Result, Records(index).Values)
             ' Stops after the fifth row; with three records all three are shown and the loop ends
             ' on its own.
             If shown = 5 Then Exit For
         Next
 
-        AppHost.MainForm.RecordListView.SelectRow(0)
+        AppHost.MainForm.RecordListView.LayoutTiles(0)
         ' The label appears only when Records is empty, since every record produces a row.
         If shown = 0 Then
             AppHost.MainForm.NoRecordsLabel.Visible = True

@@ -50,6 +50,69 @@ Partial Public NotInheritable Class CustomTitleForm
 #Region "Preferences Menu Functions"
 
     ''' <summary>
+    ''' Builds the chart for table: one 19 by 11 tag per cell on a 30 by 13 pixel grid, with the
+    ''' dealer-card headers on top, the player-hand labels on the left and the legend, one tag per
+    ''' cell code, under the grid.
+    ''' </summary>
+    Public Sub New(ByVal table As LookupTable)
+        InitializeComponent()
+
+        sPreferences = table.Cells
+        Dim lastRow As Integer = sPreferences.GetUpperBound(0)
+        Dim lastColumn As Integer = sPreferences.GetUpperBound(1)
+        ReDim pPreferencesBoxLoc(lastRow, lastColumn)
+        For x As Integer = 0 To lastRow
+            For y As Integer = 0 To lastColumn
+                pPreferencesBoxLoc(x, y) = New Point(30 + y * 30, 36 + x * 13)
+            Next
+        Next
+
+        ' Hit areas fill the grid without gaps: one full-height strip per dealer-card column and
+        ' one full-width strip per player-hand row.
+        Dim gridLeft As Integer = pPreferencesBoxLoc(1, 1).X - 5, gridTop As Integer = pPreferencesBoxLoc(1, 1).Y - 1
+        ReDim oPreferencesTextRects(lastColumn - 1)
+        For y As Integer = 1 To lastColumn
+            oPreferencesTextRects(y - 1) = New Rectangle(pPreferencesBoxLoc(1, y).X - 5, gridTop, 30, lastRow * 13)
+        Next
+        ReDim oPreferencesRects(lastRow - 1)
+        For x As Integer = 1 To lastRow
+            oPreferencesRects(x - 1) = New Rectangle(gridLeft, pPreferencesBoxLoc(x, 1).Y - 1, lastColumn * 30, 13)
+        Next
+
+        Dim codes As New List(Of String)
+        For x As Integer = 1 To lastRow
+            For y As Integer = 1 To lastColumn
+                If Not codes.Contains(sPreferences(x, y)) Then codes.Add(sPreferences(x, y))
+            Next
+        Next
+        ReDim pUpperLevelTD(codes.Count - 1)
+        For index As Integer = 0 To codes.Count - 1
+            pUpperLevelTD(index).Label = codes(index)
+            pUpperLevelTD(index).Location = New Point(30 + index * 30, 36 + (lastRow + 2) * 13)
+        Next
+
+        sfFormat = New StringFormat With {.Alignment = StringAlignment.Center, .LineAlignment = StringAlignment.Center}
+        fFont = New Font(FontFamily.GenericSansSerif, 9, FontStyle.Regular, GraphicsUnit.Pixel)
+        mouseRect = New Rectangle(0, 0, Me.Width, 30)
+        cXOver = -1
+        cYOver = -1
+        CreateTheRegion()
+
+        bmpBackgroundPreferences = New Bitmap(Me.Width, Me.Height)
+        Dim g As Graphics = Graphics.FromImage(bmpBackgroundPreferences)
+        g.Clear(Me.BackColor)
+        For x As Integer = 0 To lastRow
+            For y As Integer = 0 To lastColumn
+                If x > 0 Or y > 0 Then DrawStringCustom(g, pPreferencesBoxLoc(x, y), sPreferences(x, y), ButtonState.Normal)
+            Next
+        Next
+        For index As Integer = 0 To pUpperLevelTD.GetUpperBound(0)
+            DrawStringCustom(g, pUpperLevelTD(index).Location, pUpperLevelTD(index).Label, ButtonState.Normal)
+        Next
+        g.Dispose()
+    End Sub
+
+    ''' <summary>
     ''' Same stepped corner cut as the popup frame, but with no hole, so the whole rectangle stays
     ''' part of the window.
     ''' </summary>

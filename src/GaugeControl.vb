@@ -33,6 +33,17 @@ Public NotInheritable Class GaugeControl
 
 #Region " Delegates "
     Public Delegate Sub ValueChangedHandler()
+    Public Custom Event ValueChanged As ValueChangedHandler
+        AddHandler(ByVal value As ValueChangedHandler)
+            Me.AddValueChanged(value)
+        End AddHandler
+        RemoveHandler(ByVal value As ValueChangedHandler)
+            Me.RemoveValueChanged(value)
+        End RemoveHandler
+        RaiseEvent()
+            If Me.valueChangedListeners IsNot Nothing Then Me.valueChangedListeners.Invoke()
+        End RaiseEvent
+    End Event
 #End Region
 
 #Region " Methods "

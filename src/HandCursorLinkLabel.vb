@@ -20,6 +20,17 @@ Public NotInheritable Class HandCursorLinkLabel
 
 #Region " Delegates "
     Public Delegate Sub ClickedHandler()
+    Public Custom Event Clicked As ClickedHandler
+        AddHandler(ByVal value As ClickedHandler)
+            Me.AddClicked(value)
+        End AddHandler
+        RemoveHandler(ByVal value As ClickedHandler)
+            Me.RemoveClicked(value)
+        End RemoveHandler
+        RaiseEvent()
+            If Me.clickedListeners IsNot Nothing Then Me.clickedListeners.Invoke()
+        End RaiseEvent
+    End Event
 #End Region
 
 #Region " Constructors "

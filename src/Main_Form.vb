@@ -55,6 +55,8 @@ Public NotInheritable Class PopupForm
         ' 0.2505, 0.37525, 0.437625 and 0.4688, then is set to exactly 0.5.
         Dim dOpacity As Double = 1 / 2
         Const dStart As Double = 0.001
+        ' The caller's size is the one to grow toward.
+        targetSize = Me.Size
 
         'Make the window really small and completely transparent before we prepare to show it
         Me.Opacity = dStart

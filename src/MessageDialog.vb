@@ -19,6 +19,44 @@ Partial Public NotInheritable Class MessageDialog
         MyBase.New()
         Call InitializeComponent()
     End Sub
+
+    ''' <summary>
+    ''' Shows only the buttons that buttons names, right-aligned in one row 15 pixels under the
+    ''' message, and sizes the form to the message (or to the row, if wider) before the corners are
+    ''' cut, since ApplyRoundedCorners reads the final size.
+    ''' </summary>
+    Public Sub New(ByVal title As String, ByVal text As String, ByVal icon As DialogLauncher.DialogIcon, ByVal buttons As DialogLauncher.DialogButtons)
+        Me.New()
+        Me.Text = title
+        lblMessage.Text = text
+        Select Case icon
+            Case DialogLauncher.DialogIcon.Information : picIcon.Image = ImageResources.GetBitmap24()
+            Case DialogLauncher.DialogIcon.Warning : picIcon.Image = ImageResources.GetBitmap25()
+            Case DialogLauncher.DialogIcon.Error : picIcon.Image = ImageResources.GetBitmap26()
+        End Select
+        Dim shown() As DialogButton
+        Select Case buttons
+            Case DialogLauncher.DialogButtons.OK : shown = New DialogButton() {btnOk}
+            Case DialogLauncher.DialogButtons.OKCancel : shown = New DialogButton() {btnOk, btnCancel}
+            Case DialogLauncher.DialogButtons.RetryCancel : shown = New DialogButton() {btnRetry, btnCancel}
+            Case DialogLauncher.DialogButtons.YesNo : shown = New DialogButton() {btnYes, btnNo}
+            Case DialogLauncher.DialogButtons.YesNoCancel : shown = New DialogButton() {btnYes, btnNo, btnCancel}
+            Case Else : shown = New DialogButton() {btnRetry, btnRestart, btnExit}
+        End Select
+        For Each button As DialogButton In New DialogButton() {btnOk, btnRetry, btnCancel, btnExit, btnYes, btnNo, btnRestart}
+            button.Visible = Array.IndexOf(shown, button) >= 0
+        Next
+        ' Buttons are 75 pixels wide with 6 pixels between them.
+        Dim rowWidth As Integer = shown.Length * 81 - 6
+        Dim top As Integer = Math.Max(lblMessage.Bottom, picIcon.Bottom) + 15
+        Me.ClientSize = New Size(Math.Max(lblMessage.Right + 20, rowWidth + 40), top + 23 + 15)
+        For index As Integer = 0 To shown.GetUpperBound(0)
+            shown(index).Location = New Point(Me.ClientSize.Width - 20 - rowWidth + index * 81, top)
+        Next
+        ' The caption strip is the 39-pixel top band that Paint draws the title in.
+        captionBounds = New Rectangle(0, 0, Me.Width, 39)
+        ApplyRoundedCorners()
+    End Sub
 #End Region
 
 #Region " Methods "
@@ -73,7 +111,7 @@ Partial Public NotInheritable Class MessageDialog
 #End Region
 
 #Region " Event Definitions "
-    Private Sub MessageDialog_Paint(ByVal sender As Object, ByVal e As PaintEventArgs)
+    Private Sub MessageDialog_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles Me.Paint
         Dim g As Graphics = e.Graphics
         g.FillRectangle(New SolidBrush(Color.FromArgb(50, 50, 50)), New Rectangle(0, 0, Width, Height))
         ' Nine-slice frame from a 20×49 bitmap. The 10×39 top corners and 10×10 bottom corners are

@@ -10,6 +10,17 @@ Imports System.Runtime.CompilerServices
 Public NotInheritable Class RoundedIconButton : Inherits UserControl
     Public Delegate Sub ClickedHandler()
     Public Delegate Sub HoverHandler()
+    Public Custom Event ItemSelected As ClickedHandler
+        AddHandler(ByVal value As ClickedHandler)
+            Me.AddClicked(value)
+        End AddHandler
+        RemoveHandler(ByVal value As ClickedHandler)
+            Me.RemoveClicked(value)
+        End RemoveHandler
+        RaiseEvent()
+            If Me.clickedHandlers IsNot Nothing Then Me.clickedHandlers.Invoke()
+        End RaiseEvent
+    End Event
     ''' <summary>
     ''' Per-pixel alpha for one 4x4 corner, indexed (row, column) from the corner outward; Paint
     ''' mirrors it into all four corners over the highlight color.

@@ -53,16 +53,16 @@ Partial Class ScrollingTextBox
         Me.SB.MaximumSize = New System.Drawing.Size(5, 10000)
         Me.SB.MinimumSize = New System.Drawing.Size(5, 10)
         Me.SB.Name = "SB"
-        Me.SB.Scrolly_Backcolor = System.Drawing.Color.FromArgb(CType(CType(30, Byte), Integer), CType(CType(30, Byte), Integer), CType(CType(30, Byte), Integer))
-        Me.SB.Scrolly_Backcolor2 = System.Drawing.Color.FromArgb(CType(CType(35, Byte), Integer), CType(CType(35, Byte), Integer), CType(CType(35, Byte), Integer))
-        Me.SB.Tprocess = 200
+        Me.SB.Stroke = System.Drawing.Color.FromArgb(CType(CType(30, Byte), Integer), CType(CType(30, Byte), Integer), CType(CType(30, Byte), Integer))
+        Me.SB.Surface = System.Drawing.Color.FromArgb(CType(CType(35, Byte), Integer), CType(CType(35, Byte), Integer), CType(CType(35, Byte), Integer))
+        Me.SB.ThumbSize = 200
         Me.SB.Size = New System.Drawing.Size(5, 77)
-        Me.SB.Sliderbar_Backcolor = System.Drawing.Color.FromArgb(CType(CType(60, Byte), Integer), CType(CType(60, Byte), Integer), CType(CType(60, Byte), Integer))
-        Me.SB.Sliderbar_Backcolor2 = System.Drawing.Color.FromArgb(CType(CType(80, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(80, Byte), Integer))
+        Me.SB.Thumb = System.Drawing.Color.FromArgb(CType(CType(60, Byte), Integer), CType(CType(60, Byte), Integer), CType(CType(60, Byte), Integer))
+        Me.SB.ThumbGripper = System.Drawing.Color.FromArgb(CType(CType(80, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(80, Byte), Integer))
         Me.SB.TabIndex = 1
-        Me.SB.Scrolly_Gap = 13
-        Me.SB.Scrolly_Value = 20
-        Me.SB.Scrolly_Last = 100
+        Me.SB.SmallChange = 13
+        Me.SB.Value = 20
+        Me.SB.ViewportSize = 100
         '
         'ScrollingTextBox
         '

@@ -126,9 +126,9 @@ Public Class ScrollingTextBox
     ''' </summary>
     Private Sub RTB_ContentsResized(ByVal sender As Object, ByVal e As System.Windows.Forms.ContentsResizedEventArgs) Handles RTB.ContentsResized
         RTB.Height = e.NewRectangle.Height
-        SB.Scrolly_Last = Panel1.Height
-        SB.Tprocess = RTB.Height
-        If RTB.Height <= Panel1.Height Then SB.Scrolly_Value = 0
+        SB.ViewportSize = Panel1.Height
+        SB.ThumbSize = RTB.Height
+        If RTB.Height <= Panel1.Height Then SB.Value = 0
     End Sub
 
     Private Sub roundbox_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
@@ -157,22 +157,22 @@ Public Class ScrollingTextBox
 
     ''' <summary>
     ''' A positive delta (wheel up) lowers the value. The result is then rounded to a multiple of
-    ''' Scrolly_Gap, so with a gap of 13 a value of 20 becomes 33 and then 39.
+    ''' SmallChange, so with a gap of 13 a value of 20 becomes 33 and then 39.
     ''' </summary>
     Private Sub sveci(ByVal e As System.Windows.Forms.MouseEventArgs)
         If e.Delta > 0 Then
-            SB.Scrolly_Value -= SB.Scrolly_Gap
+            SB.Value -= SB.SmallChange
         Else
-            SB.Scrolly_Value += SB.Scrolly_Gap
+            SB.Value += SB.SmallChange
         End If
 
-        If SB.Scrolly_Value <> Math.Round(SB.Scrolly_Value / SB.Scrolly_Gap) * SB.Scrolly_Gap Then SB.Scrolly_Value = CInt(Math.Round(SB.Scrolly_Value / SB.Scrolly_Gap) * SB.Scrolly_Gap)
+        If SB.Value <> Math.Round(SB.Value / SB.SmallChange) * SB.SmallChange Then SB.Value = CInt(Math.Round(SB.Value / SB.SmallChange) * SB.SmallChange)
     End Sub
 
-    Private Sub SB_Scroly_ValueChanged() Handles SB.Scroly_ValueChanged
+    Private Sub SB_Scroly_ValueChanged() Handles SB.ScrollChanged
         ' Moving the RichTextBox up inside Panel1 lets the panel clip away the rows above the
         ' view.
-        RTB.Top = -SB.Scrolly_Value
+        RTB.Top = -SB.Value
     End Sub
 
     Private Sub RTB_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles RTB.MouseDown
@@ -204,12 +204,12 @@ Public Class ScrollingTextBox
             If scrollmoving Then
                 AppHost.Sleep(100)
             End If
-            SB.Scrolly_Value += (car - bottomon) * 13
+            SB.Value += (car - bottomon) * 13
         ElseIf car < bottomart Then
             If scrollmoving Then
                 AppHost.Sleep(100)
             End If
-            SB.Scrolly_Value -= (bottomart - car) * 13
+            SB.Value -= (bottomart - car) * 13
         End If
         selstart = RTB.SelectionStart
         sellength = RTB.SelectionLength

@@ -15,7 +15,20 @@ Public Class frmMsgBoxNotFound
     ''' </summary>
     Private mouseInPorBar As Rectangle
 
-    Private Sub frmMsgBoxNotFound_Shown(ByVal sender As Object, ByVal e As System.EventArgs)
+    ''' <summary>
+    ''' The designer lays the two panels side by side; the form opens with only the short panel,
+    ''' sized to it with the same 12-pixel margin all round, and the advice panel waiting hidden in
+    ''' its place. The caption strip is the margin above the panels, the only part of the top edge
+    ''' that the form itself receives.
+    ''' </summary>
+    Private Sub frmMsgBoxNotFound_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        PExtended.Visible = False
+        PExtended.Location = PInitial.Location
+        Me.ClientSize = New Size(PInitial.Right + PInitial.Left, PInitial.Bottom + PInitial.Top)
+        mouseInPorBar = New Rectangle(0, 0, Me.Width, PInitial.Top)
+    End Sub
+
+    Private Sub frmMsgBoxNotFound_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         BtnOk1.Focus()
     End Sub
     ''' <summary>
@@ -23,7 +36,7 @@ Public Class frmMsgBoxNotFound
     ''' drops 5 pixels of row 0, 3 of row 1, 2 of row 2 and 1 of rows 3 to 4, mirrored from Width
     ''' and Height elsewhere.
     ''' </summary>
-    Private Sub HomeForm_SizeChanged()
+    Private Sub HomeForm_SizeChanged() Handles Me.SizeChanged
         Dim r As New Rectangle(0, 0, Width, Height)
         Dim reg As New Region(r)
 
@@ -73,7 +86,7 @@ Public Class frmMsgBoxNotFound
         End If
     End Sub
 
-    Private Sub HomeForm_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub HomeForm_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         With e.Graphics
 
             .FillRectangle(New SolidBrush(Color.FromArgb(50, 50, 50)), New Rectangle(0, 0, Me.Width, Me.Height))
