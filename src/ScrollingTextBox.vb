@@ -131,6 +131,14 @@ Public Class ScrollingTextBox
         If RTB.Height <= Panel1.Height Then SB.Value = 0
     End Sub
 
+    ''' <summary>
+    ''' Mono's RichTextBox never raises ContentsResized, so each text change hands the content
+    ''' height on as that event would.
+    ''' </summary>
+    Private Sub RTB_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RTB.TextChanged
+        RTB_ContentsResized(RTB, New ContentsResizedEventArgs(New Rectangle(0, 0, RTB.Width, RTB.PreferredSize.Height)))
+    End Sub
+
     Private Sub roundbox_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
         RTB.Focus()
     End Sub

@@ -26,11 +26,13 @@ Public NotInheritable Class StringUtil
                 counter = 2
                 Do While (counter <= lastOccurrence)
                     startIndex = (source.IndexOf(startMarker, startIndex) + startMarker.Length)
+                    ' Checked on every pass: a later search from the not-found index would start
+                    ' over near the beginning and find an earlier marker again.
+                    If (startIndex = (startMarker.Length - 1)) Then
+                        Return String.Empty
+                    End If
                     counter += 1
                 Loop
-                If (startIndex = (startMarker.Length - 1)) Then
-                    Return String.Empty
-                End If
             End If
         Else
             ' With an empty start marker, extraction begins at the start of the text.

@@ -1,0 +1,105 @@
+''' <summary>
+''' ScrollingTextBox and its ItemScrollBar: the bar follows the content, the wheel scrolls by
+''' 13-pixel lines, the caret is kept in view and the height snaps to whole lines.
+''' </summary>
+Public Class ScrollingTextBoxTests
+
+    ''' <summary>
+    ''' Turns the wheel over the box as a user's mouse would.
+    ''' </summary>
+    Private Class WheelBox
+        Inherits ScrollingTextBox
+        Public Sub Wheel(ByVal delta As Integer)
+            Me.OnMouseWheel(New MouseEventArgs(MouseButtons.None, 0, 10, 10, delta))
+        End Sub
+    End Class
+
+    Private Shared Sub Settle()
+        For pass As Integer = 1 To 5
+            Application.DoEvents()
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub ScrollsLongTextByLinesAndKeepsTheCaretInView()
+        Using host As New Form With {.ClientSize = New Size(300, 300)}, box As New WheelBox
+            box.Size = New Size(178, 100)
+            host.Controls.Add(box)
+            host.Show()
+            box.SetText(String.Join(vbLf, Enumerable.Range(1, 40).Select(Function(n) "Line " & n)))
+            Settle()
+
+            ' 100 snaps to 7 lines of 13 plus 12 pixels of padding.
+            Assert.Equal(103, box.Height)
+            Assert.Equal(box.Panel1.Height, box.SB.ViewportSize)
+            Assert.Equal(box.RTB.Height, box.SB.ThumbSize)
+            Assert.True(box.SB.ThumbSize > box.SB.ViewportSize * 3)
+
+            box.SB.Value = 0
+            box.Wheel(-120)
+            Assert.Equal(13, box.SB.Value)
+            Assert.Equal(-13, box.RTB.Top)
+            box.Wheel(-120)
+            box.Wheel(120)
+            Assert.Equal(13, box.SB.Value)
+
+            ' Moving the caret to the end scrolls it into view, and back to the start returns.
+            box.RTB.Select(box.RTB.TextLength, 0)
+            Settle()
+            Dim lastLine As Integer = box.RTB.GetLineFromCharIndex(box.RTB.TextLength)
+            Assert.True(box.SB.Value >= (lastLine + 1) * 13 - box.Panel1.Height, "caret line below the view")
+            box.RTB.Select(0, 0)
+            Settle()
+            Assert.Equal(0, box.SB.Value)
+            Assert.Equal(0, box.RTB.Top)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ValueStaysWithinTheContentAndFollowsItsShrinking()
+        Using host As New Form With {.ClientSize = New Size(300, 300)}, box As New WheelBox
+            box.Size = New Size(178, 100)
+            host.Controls.Add(box)
+            host.Show()
+            box.SetText(String.Join(vbLf, Enumerable.Range(1, 40).Select(Function(n) "Line " & n)))
+            Settle()
+
+            box.SB.Value = 100000
+            Assert.Equal(box.SB.ThumbSize - box.SB.ViewportSize, box.SB.Value)
+            box.SB.Value = -5
+            Assert.Equal(0, box.SB.Value)
+            box.Wheel(120)
+            Assert.Equal(0, box.SB.Value)
+
+            ' Content that fits brings the text back to the top.
+            box.SB.Value = 26
+            box.SetText("Short")
+            Settle()
+            Assert.Equal(0, box.SB.Value)
+            Assert.Equal(0, box.RTB.Top)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DraggingTheThumbMovesTheView()
+        Using host As New Form With {.ClientSize = New Size(300, 300)}, box As New WheelBox
+            box.Size = New Size(178, 100)
+            host.Controls.Add(box)
+            host.Show()
+            box.SetText(String.Join(vbLf, Enumerable.Range(1, 40).Select(Function(n) "Line " & n)))
+            Settle()
+            box.SB.Value = 0
+
+            Dim bar As ItemScrollBar = box.SB
+            Dim press As New Reflection.BindingFlags
+            Dim raise As Reflection.MethodInfo = GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+            raise.Invoke(bar, New Object() {New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0)})
+            GetType(Control).GetMethod("OnMouseMove", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(bar, New Object() {New MouseEventArgs(MouseButtons.Left, 0, 2, bar.Height, 0)})
+            GetType(Control).GetMethod("OnMouseUp", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(bar, New Object() {New MouseEventArgs(MouseButtons.Left, 1, 2, bar.Height, 0)})
+
+            Assert.Equal(bar.ThumbSize - bar.ViewportSize, bar.Value)
+            Assert.Equal(-bar.Value, box.RTB.Top)
+        End Using
+    End Sub
+
+End Class
