@@ -20,14 +20,22 @@ Public Class ScrollingTextBoxTests
         Next
     End Sub
 
+    ''' <summary>
+    ''' A 100-pixel box holding 40 lines, shown in host.
+    ''' </summary>
+    Private Shared Function ShowLongText(ByVal host As Form) As WheelBox
+        Dim box As New WheelBox With {.Size = New Size(178, 100)}
+        host.Controls.Add(box)
+        host.Show()
+        box.SetText(String.Join(vbLf, Enumerable.Range(1, 40).Select(Function(n) "Line " & n)))
+        Settle()
+        Return box
+    End Function
+
     <Fact>
     Public Sub ScrollsLongTextByLinesAndKeepsTheCaretInView()
-        Using host As New Form With {.ClientSize = New Size(300, 300)}, box As New WheelBox
-            box.Size = New Size(178, 100)
-            host.Controls.Add(box)
-            host.Show()
-            box.SetText(String.Join(vbLf, Enumerable.Range(1, 40).Select(Function(n) "Line " & n)))
-            Settle()
+        Using host As New Form With {.ClientSize = New Size(300, 300)}
+            Dim box As WheelBox = ShowLongText(host)
 
             ' 100 snaps to 7 lines of 13 plus 12 pixels of padding.
             Assert.Equal(103, box.Height)
@@ -57,12 +65,8 @@ Public Class ScrollingTextBoxTests
 
     <Fact>
     Public Sub ValueStaysWithinTheContentAndFollowsItsShrinking()
-        Using host As New Form With {.ClientSize = New Size(300, 300)}, box As New WheelBox
-            box.Size = New Size(178, 100)
-            host.Controls.Add(box)
-            host.Show()
-            box.SetText(String.Join(vbLf, Enumerable.Range(1, 40).Select(Function(n) "Line " & n)))
-            Settle()
+        Using host As New Form With {.ClientSize = New Size(300, 300)}
+            Dim box As WheelBox = ShowLongText(host)
 
             box.SB.Value = 100000
             Assert.Equal(box.SB.ThumbSize - box.SB.ViewportSize, box.SB.Value)
@@ -82,20 +86,16 @@ Public Class ScrollingTextBoxTests
 
     <Fact>
     Public Sub DraggingTheThumbMovesTheView()
-        Using host As New Form With {.ClientSize = New Size(300, 300)}, box As New WheelBox
-            box.Size = New Size(178, 100)
-            host.Controls.Add(box)
-            host.Show()
-            box.SetText(String.Join(vbLf, Enumerable.Range(1, 40).Select(Function(n) "Line " & n)))
-            Settle()
+        Using host As New Form With {.ClientSize = New Size(300, 300)}
+            Dim box As WheelBox = ShowLongText(host)
             box.SB.Value = 0
 
+            ' Press on the thumb at the top and drag it to the bottom of the track.
             Dim bar As ItemScrollBar = box.SB
-            Dim press As New Reflection.BindingFlags
-            Dim raise As Reflection.MethodInfo = GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-            raise.Invoke(bar, New Object() {New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0)})
-            GetType(Control).GetMethod("OnMouseMove", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(bar, New Object() {New MouseEventArgs(MouseButtons.Left, 0, 2, bar.Height, 0)})
-            GetType(Control).GetMethod("OnMouseUp", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(bar, New Object() {New MouseEventArgs(MouseButtons.Left, 1, 2, bar.Height, 0)})
+            Dim flags As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+            GetType(Control).GetMethod("OnMouseDown", flags).Invoke(bar, New Object() {New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0)})
+            GetType(Control).GetMethod("OnMouseMove", flags).Invoke(bar, New Object() {New MouseEventArgs(MouseButtons.Left, 0, 2, bar.Height, 0)})
+            GetType(Control).GetMethod("OnMouseUp", flags).Invoke(bar, New Object() {New MouseEventArgs(MouseButtons.Left, 1, 2, bar.Height, 0)})
 
             Assert.Equal(bar.ThumbSize - bar.ViewportSize, bar.Value)
             Assert.Equal(-bar.Value, box.RTB.Top)
