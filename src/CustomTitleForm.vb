@@ -29,8 +29,8 @@ Partial Public NotInheritable Class CustomTitleForm
     Private xOver As Integer
     Private yOver As Integer
     ''' <summary>
-    ''' Row hit-test areas, of which the mouse handler scans the first 10, while the column array
-    ''' below is scanned for 35. Both arrays must be at least that long.
+    ''' Dealer-card column hit-test areas, of which the mouse handler scans the first 10, while the
+    ''' player-hand row array below is scanned for 35. Both arrays must be at least that long.
     ''' </summary>
     Private oPreferencesTextRects() As Rectangle
     Private oPreferencesRects() As Rectangle
