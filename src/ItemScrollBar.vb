@@ -56,7 +56,7 @@ Public Class ItemScrollBar
     ''' <summary>
     ''' The step a wheel notch moves the view.
     ''' </summary>
-    Public Property SmallChange As Integer = 1
+    Public Property SmallChange As Integer = 10
 
     ''' <summary>
     ''' The length of the content. Shrinking it pulls Value back into range.
@@ -161,7 +161,7 @@ Public Class ItemScrollBar
     ''' <summary>
     ''' The thumb's place on the track: its length is the viewport's share of the track, and its
     ''' top moves over the rest of the track as Value runs from 0 to its maximum. For example, a
-    ''' 100-pixel track, content 400, viewport 100 and Value 150 give a 25-pixel thumb at 37.
+    ''' 100-pixel track, content 400, viewport 100 and Value 150 give a 25-pixel thumb at 38.
     ''' </summary>
     Private Function GetThumbBounds() As Rectangle
         If contentLength <= viewportLength Then Return New Rectangle(0, 0, Width, Height)

@@ -205,7 +205,7 @@ Partial Class MainWindow
         '
         Me.RecordListView.Location = New System.Drawing.Point(12, 340)
         Me.RecordListView.Name = "RecordListView"
-        Me.RecordListView.Size = New System.Drawing.Size(306, 208)
+        Me.RecordListView.Size = New System.Drawing.Size(306, 302)
         Me.RecordListView.TabIndex = 21
         '
         'MainWindow
@@ -213,7 +213,7 @@ Partial Class MainWindow
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(50, Byte), Integer), CType(CType(50, Byte), Integer), CType(CType(50, Byte), Integer))
-        Me.ClientSize = New System.Drawing.Size(330, 560)
+        Me.ClientSize = New System.Drawing.Size(330, 654)
         Me.Controls.Add(Me.GeneralFirstBox)
         Me.Controls.Add(Me.GeneralSecondBox)
         Me.Controls.Add(Me.GroupOneCheck)

@@ -39,7 +39,7 @@ Public NotInheritable Class ProgressTracker
         Me.pBar = ProgressBarControl
     End Sub
     Public Sub AdvanceProgress(ByVal [Step] As Integer, ByVal PercentOfStep As Single)
-        Dim CompletedTicks As Integer = 0
+        Dim CompletedTicks As Single = 0
         ' Steps are zero-based, and Step must index an existing weight.
         For CurrentStep As Integer = 0 To [Step] - 1
             CompletedTicks += Me.GetWeights()(CurrentStep)
@@ -49,8 +49,8 @@ Public NotInheritable Class ProgressTracker
         ElseIf PercentOfStep > 1.0F Then
             PercentOfStep = 1.0F
         End If
-        ' The sum is a Single and is rounded back into the Integer. Example: weights {2,3,5}, step
-        ' 1 at 0.5 gives 2 + 1.5 = 3.5, which rounds half-to-even to 4, so the gauge shows 40.
+        ' The sum keeps the fraction of the current step. Example: weights {2,3,5}, step 1 at 0.5
+        ' gives 2 + 1.5 = 3.5 of 10, so the gauge shows 35.
         CompletedTicks += Me.GetWeights()([Step]) * PercentOfStep
         ' With a zero total the gauge is left unchanged rather than being given a NaN or infinite
         ' percentage.

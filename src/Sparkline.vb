@@ -109,9 +109,13 @@ Partial Public NotInheritable Class Sparkline
 
     End Sub
 
+    ''' <summary>
+    ''' Flushed at once, because Mono's double buffer otherwise shows only the background.
+    ''' </summary>
     Private Sub Sparkline_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles MyBase.Paint
 
         e.Graphics.DrawImageUnscaled(gfxBuffer, New Point(0, 0))
+        e.Graphics.Flush()
 
     End Sub
 

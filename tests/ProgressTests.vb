@@ -11,15 +11,15 @@ Public Class ProgressTests
             Dim tracker As New ProgressTracker(gauge)
             tracker.SetWeights(New Integer() {2, 3, 5})
 
-            ' Step 1 half done: 2 + 1.5 rounds half-to-even to 4 of 10.
+            ' Step 1 half done: 2 + 1.5 of 10.
             tracker.AdvanceProgress(1, 0.5F)
-            Assert.Equal(40.0F, gauge.GetPercentValue())
+            Assert.Equal(35.0F, gauge.GetPercentValue())
             ' The fraction is clamped to the whole step.
             tracker.AdvanceProgress(2, 3.0F)
             Assert.Equal(100.0F, gauge.GetPercentValue())
             tracker.AdvanceProgress(0, -1.0F)
             Assert.Equal(0.0F, gauge.GetPercentValue())
-            Assert.Equal(New Single() {40.0F, 100.0F, 0.0F}, seen.ToArray())
+            Assert.Equal(New Single() {35.0F, 100.0F, 0.0F}, seen.ToArray())
         End Using
     End Sub
 

@@ -1,7 +1,5 @@
-Imports System.Reflection
-
 ''' <summary>
-''' Sparkline's three drawing paths, read from the buffer that Paint copies to the screen.
+''' Sparkline's three drawing paths, read from the screen where a shown form holds the graph.
 ''' </summary>
 Public Class SparklineTests
 
@@ -9,12 +7,24 @@ Public Class SparklineTests
     Private Shared ReadOnly Back As Color = Color.FromArgb(25, 25, 25)
 
     Private Shared Function Draw(ByVal values As Single()) As Bitmap
-        Dim graph As New Sparkline With {.Size = New Size(200, 100)}
-        graph.BackColor = Back
-        graph.SetLineColor(Color.FromArgb(140, 140, 140))
-        graph.SetLabelColor(Guide)
-        graph.SetValues(values)
-        Return CType(GetType(Sparkline).GetField("gfxBuffer", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(graph), Bitmap)
+        Using host As New Form With {.FormBorderStyle = FormBorderStyle.None, .StartPosition = FormStartPosition.Manual, .Bounds = New Rectangle(20, 20, 200, 100)}
+            Dim graph As New Sparkline With {.Size = New Size(200, 100)}
+            host.Controls.Add(graph)
+            host.Show()
+            graph.BackColor = Back
+            graph.SetLineColor(Color.FromArgb(140, 140, 140))
+            graph.SetLabelColor(Guide)
+            graph.SetValues(values)
+            For pass As Integer = 1 To 10
+                Application.DoEvents()
+                Threading.Thread.Sleep(10)
+            Next
+            Dim screen As New Bitmap(200, 100)
+            Using copy As Graphics = Graphics.FromImage(screen)
+                copy.CopyFromScreen(graph.PointToScreen(Point.Empty), Point.Empty, screen.Size)
+            End Using
+            Return screen
+        End Using
     End Function
 
     ''' <summary>

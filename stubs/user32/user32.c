@@ -81,7 +81,9 @@ static unsigned char *find_property(Display *d, Window w, Atom property, Atom ty
 
 /* The window manager's active window when it names one, else the top-level window holding the
  * keyboard focus. With no window manager the focus usually stays PointerRoot, where keys go to
- * the window under the pointer, so that window is the foreground one. 0 when there is none. */
+ * the window under the pointer, so that window is the foreground one. Mono wraps each form in an
+ * outer window whose only child is the form's Handle, so that child is returned. 0 when there is
+ * none. */
 intptr_t GetForegroundWindow(void)
 {
     Display *d = display();
@@ -106,6 +108,10 @@ intptr_t GetForegroundWindow(void)
         if (found == None) return 0;
         found = top_level(d, found);
     }
+    Window root, parent, *children = NULL;
+    unsigned int count_children = 0;
+    if (XQueryTree(d, found, &root, &parent, &children, &count_children) && count_children == 1) found = children[0];
+    if (children) XFree(children);
     return (intptr_t)found;
 }
 
@@ -134,14 +140,21 @@ int32_t GetWindowRect(int32_t window, RECT *rect)
 #define SWP_NOZORDER 0x4
 #define HWND_BOTTOM 1
 
-/* Moves and sizes the window's top-level window, then raises it (HWND_TOP, HWND_TOPMOST and
- * HWND_NOTOPMOST all put it above the others here) or lowers it for HWND_BOTTOM. */
+/* Moves and sizes the window's top-level window so that the window itself gets the rectangle
+ * asked for (Mono sizes a bordered form's outer window to its client area, smaller than the form),
+ * then raises it (HWND_TOP, HWND_TOPMOST and HWND_NOTOPMOST all put it above the others here) or
+ * lowers it for HWND_BOTTOM. */
 int32_t SetWindowPos(intptr_t window, intptr_t insert_after, int32_t x, int32_t y, int32_t width, int32_t height, uint32_t flags)
 {
     Display *d = display();
     if (!d) return 0;
     XErrorHandler previous = begin_requests();
     Window w = top_level(d, (Window)window);
+    XWindowAttributes own, outer;
+    if (XGetWindowAttributes(d, (Window)window, &own) && XGetWindowAttributes(d, w, &outer)) {
+        width -= own.width - outer.width;
+        height -= own.height - outer.height;
+    }
     if (!(flags & SWP_NOMOVE)) XMoveWindow(d, w, x, y);
     if (!(flags & SWP_NOSIZE) && width > 0 && height > 0) XResizeWindow(d, w, (unsigned)width, (unsigned)height);
     if (!(flags & SWP_NOZORDER)) {
@@ -152,16 +165,19 @@ int32_t SetWindowPos(intptr_t window, intptr_t insert_after, int32_t x, int32_t 
 
 /* The id of the process that owns the window: the _NET_WM_PID its toolkit may set, else what the
  * X server knows of the client that created it (the X-Resource extension). The process's main
- * thread has the same id on Linux, so that is what the function returns. */
+ * thread has the same id on Linux, so that is what the function returns. 0 for no window. */
 int32_t GetWindowThreadProcessId(intptr_t window, int32_t *process_id)
 {
     Display *d = display();
     int32_t pid = 0;
     if (d) {
         XErrorHandler previous = begin_requests();
+        XWindowAttributes attributes;
         unsigned long count;
-        unsigned char *data = find_property(d, (Window)window, XInternAtom(d, "_NET_WM_PID", False), XA_CARDINAL, &count);
-        if (data) {
+        unsigned char *data = NULL;
+        if (!XGetWindowAttributes(d, (Window)window, &attributes)) {
+            /* no such window */
+        } else if ((data = find_property(d, (Window)window, XInternAtom(d, "_NET_WM_PID", False), XA_CARDINAL, &count))) {
             pid = (int32_t)*(unsigned long *)data;
             XFree(data);
         } else {
@@ -181,7 +197,8 @@ int32_t GetWindowThreadProcessId(intptr_t window, int32_t *process_id)
 }
 
 /* Copies the window's title (its _NET_WM_NAME, else WM_NAME, looked up through its ancestors) as
- * UTF-8 into text, cut to capacity - 1 bytes and ended with a zero; returns its length. */
+ * UTF-8 into text, cut at a character boundary to at most capacity - 1 bytes and ended with a
+ * zero; returns its length. */
 int32_t GetWindowText(intptr_t window, char *text, int32_t capacity)
 {
     Display *d = display();
@@ -195,6 +212,7 @@ int32_t GetWindowText(intptr_t window, char *text, int32_t capacity)
     end_requests(d, previous);
     if (!data) return 0;
     size_t length = count < (unsigned long)(capacity - 1) ? count : (size_t)(capacity - 1);
+    while (length > 0 && length < count && (data[length] & 0xC0) == 0x80) length--;
     memcpy(text, data, length);
     text[length] = '\0';
     XFree(data);
