@@ -116,6 +116,8 @@ Public Class ScrollingTextBox
         ' The RichTextBox gets only a width here; its height follows its contents.
         Panel1.Bounds = New Rectangle(6, 6, Width - 21, Height - 12)
         RTB.Width = Panel1.Width
+        ' A new width re-wraps the text; Windows raises ContentsResized for it, Mono does not.
+        RTB_TextChanged(RTB, EventArgs.Empty)
         SB.Bounds = New Rectangle(Width - 11, 6, 5, Height - 12)
         Refresh()
     End Sub
@@ -132,11 +134,13 @@ Public Class ScrollingTextBox
     End Sub
 
     ''' <summary>
-    ''' Mono's RichTextBox never raises ContentsResized, so each text change hands the content
-    ''' height on as that event would.
+    ''' Mono's RichTextBox never raises ContentsResized, so each text change, and the showing that
+    ''' first lays out text set before it, hands on as that event would the height the text is laid
+    ''' out to: from its first to its last wrapped line, plus that 13-pixel line.
     ''' </summary>
-    Private Sub RTB_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RTB.TextChanged
-        RTB_ContentsResized(RTB, New ContentsResizedEventArgs(New Rectangle(0, 0, RTB.Width, RTB.PreferredSize.Height)))
+    Private Sub RTB_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RTB.TextChanged, RTB.VisibleChanged
+        Dim laidOut As Integer = RTB.GetPositionFromCharIndex(RTB.TextLength).Y - RTB.GetPositionFromCharIndex(0).Y + 13
+        RTB_ContentsResized(RTB, New ContentsResizedEventArgs(New Rectangle(0, 0, RTB.Width, laidOut)))
     End Sub
 
     Private Sub roundbox_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus

@@ -40,8 +40,8 @@ Public Class ScrollingTextBoxTests
             ' 100 snaps to 7 lines of 13 plus 12 pixels of padding.
             Assert.Equal(103, box.Height)
             Assert.Equal(box.Panel1.Height, box.SB.ViewportSize)
+            Assert.Equal(40 * 13, box.RTB.Height)
             Assert.Equal(box.RTB.Height, box.SB.ThumbSize)
-            Assert.True(box.SB.ThumbSize > box.SB.ViewportSize * 3)
 
             box.SB.Value = 0
             box.Wheel(-120)
@@ -54,12 +54,34 @@ Public Class ScrollingTextBoxTests
             ' Moving the caret to the end scrolls it into view, and back to the start returns.
             box.RTB.Select(box.RTB.TextLength, 0)
             Settle()
-            Dim lastLine As Integer = box.RTB.GetLineFromCharIndex(box.RTB.TextLength)
-            Assert.True(box.SB.Value >= (lastLine + 1) * 13 - box.Panel1.Height, "caret line below the view")
+            Assert.Equal(40 * 13 - box.Panel1.Height, box.SB.Value)
             box.RTB.Select(0, 0)
             Settle()
             Assert.Equal(0, box.SB.Value)
             Assert.Equal(0, box.RTB.Top)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WrappedTextAndANewHeightReachTheBar()
+        Using host As New Form With {.ClientSize = New Size(300, 300)}
+            Dim box As New ScrollingTextBox With {.Size = New Size(160, 100)}
+            box.SetText("The quick brown fox jumps over the lazy dog and keeps running along the river bank until the evening comes and the light fades away")
+            host.Controls.Add(box)
+            host.Show()
+            Settle()
+            ' Set before the box was shown, the paragraph is wrapped and measured once shown.
+            Dim lines As Integer = box.RTB.GetLineFromCharIndex(box.RTB.TextLength) + 1
+            Assert.True(lines > 3, "the paragraph wraps")
+            Assert.Equal(lines * 13, box.SB.ThumbSize)
+
+            ' Shrunk, the bar gets the new view, and the caret at the end shows the last line.
+            box.Height = 64
+            Settle()
+            Assert.Equal(box.Panel1.Height, box.SB.ViewportSize)
+            box.RTB.Select(box.RTB.TextLength, 0)
+            Settle()
+            Assert.Equal(lines * 13 - box.Panel1.Height, box.SB.Value)
         End Using
     End Sub
 
