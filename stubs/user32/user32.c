@@ -173,14 +173,13 @@ int32_t GetWindowThreadProcessId(intptr_t window, int32_t *process_id)
     if (d) {
         XErrorHandler previous = begin_requests();
         XWindowAttributes attributes;
+        int exists = XGetWindowAttributes(d, (Window)window, &attributes);
         unsigned long count;
-        unsigned char *data = NULL;
-        if (!XGetWindowAttributes(d, (Window)window, &attributes)) {
-            /* no such window */
-        } else if ((data = find_property(d, (Window)window, XInternAtom(d, "_NET_WM_PID", False), XA_CARDINAL, &count))) {
+        unsigned char *data = exists ? find_property(d, (Window)window, XInternAtom(d, "_NET_WM_PID", False), XA_CARDINAL, &count) : NULL;
+        if (data) {
             pid = (int32_t)*(unsigned long *)data;
             XFree(data);
-        } else {
+        } else if (exists) {
             XResClientIdSpec spec = { (XID)window, XRES_CLIENT_ID_PID_MASK };
             long id_count = 0;
             XResClientIdValue *ids = NULL;
