@@ -294,7 +294,9 @@ Partial Public NotInheritable Class CustomTitleForm
 
         ' Fills a 19 by 11 tag box. The text is laid out in a box of the same size, lifted one
         ' pixel, so it stays within the tag.
-        g.FillRectangle(New SolidBrush(GetTextHssColor(Text, sColor)), New Rectangle(TextPoint, New Size(19, 11)))
+        Using tagBrush As New SolidBrush(GetTextHssColor(Text, sColor))
+            g.FillRectangle(tagBrush, New Rectangle(TextPoint, New Size(19, 11)))
+        End Using
 
         Dim iSpace As Integer = 0
         Dim cColorText As Color = Nothing
@@ -311,7 +313,9 @@ Partial Public NotInheritable Class CustomTitleForm
                 cColorText = Color.FromArgb(255, 255, 255)
         End Select
 
-        g.DrawString(Text, fFont, New SolidBrush(cColorText), New Rectangle(TextPoint.X - iSpace, TextPoint.Y - 1, 19, 11), sfFormat)
+        Using textBrush As New SolidBrush(cColorText)
+            g.DrawString(Text, fFont, textBrush, New Rectangle(TextPoint.X - iSpace, TextPoint.Y - 1, 19, 11), sfFormat)
+        End Using
 
     End Sub
 

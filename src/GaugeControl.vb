@@ -131,16 +131,24 @@ Public NotInheritable Class GaugeControl
         Dim g As Graphics = e.Graphics
         ' Four layers are drawn in order, each covering the one before: track base, track shade
         ' rows, value base, value shade rows.
-        g.FillRectangle(New SolidBrush(Me.GetTrackColor()), 0, 0, Me.Width, Me.Height)
+        Using trackBrush As New SolidBrush(Me.GetTrackColor())
+            g.FillRectangle(trackBrush, 0, 0, Me.Width, Me.Height)
+        End Using
         For i As Integer = 0 To 5
-            g.FillRectangle(New SolidBrush(Color.FromArgb(Me.trackShadeAlphas(i), Me.GetTrackShadeColor())), 0, i, Me.Width, 1)
+            Using shadeBrush As New SolidBrush(Color.FromArgb(Me.trackShadeAlphas(i), Me.GetTrackShadeColor()))
+                g.FillRectangle(shadeBrush, 0, i, Me.Width, 1)
+            End Using
         Next
         ' Example: Width 100 and value 42.5 gives 42.5, and Math.Round's default
         ' round-half-to-even makes that 42 pixels.
         fillWidth = CInt(Math.Round(Me.Width * (Me.GetPercentValue() / 100.0F)))
-        g.FillRectangle(New SolidBrush(Me.GetValueColor()), 0, 0, fillWidth, Me.Height)
+        Using valueBrush As New SolidBrush(Me.GetValueColor())
+            g.FillRectangle(valueBrush, 0, 0, fillWidth, Me.Height)
+        End Using
         For j As Integer = 0 To 5
-            g.FillRectangle(New SolidBrush(Color.FromArgb(Me.valueShadeAlphas(j), Me.GetValueShadeColor())), 0, j, fillWidth, 1)
+            Using shadeBrush As New SolidBrush(Color.FromArgb(Me.valueShadeAlphas(j), Me.GetValueShadeColor()))
+                g.FillRectangle(shadeBrush, 0, j, fillWidth, 1)
+            End Using
         Next
     End Sub
 #End Region

@@ -99,12 +99,13 @@ Public NotInheritable Class HandCursorLinkLabel
 
     ''' <summary>
     ''' The colour lives in the base DisabledLinkColor property. While disabled, it is also shown at
-    ''' once as LinkColor.
+    ''' once as LinkColor and ActiveLinkColor.
     ''' </summary>
     Public Sub SetDisabledLinkColor(ByVal NewColor As Color)
         Me.DisabledLinkColor = NewColor
         If Not Me.GetEnabledState() Then
             Me.LinkColor = Me.DisabledLinkColor
+            Me.ActiveLinkColor = Me.DisabledLinkColor
         End If
     End Sub
 

@@ -25,13 +25,14 @@ Public NotInheritable Class ImageMatcher
 
     ''' <summary>
     ''' Keeps the original bitmap but stores a 24bpp copy as a complete in-memory BMP file, header
-    ''' included, which Match indexes directly. Width and height come from the original image.
+    ''' included, which Match indexes directly. Width and height come from the original image, and
+    ''' the copy is drawn at that pixel size whatever the image's resolution.
     ''' </summary>
     Public Sub SetSourceImage(ByVal image As Bitmap)
         _sourceImage = image
         Dim converted As New Bitmap(image.Width, image.Height, PixelFormat.Format24bppRgb)
         Dim graphics As Graphics = Graphics.FromImage(converted)
-        graphics.DrawImageUnscaled(image, 0, 0)
+        graphics.DrawImage(image, 0, 0, image.Width, image.Height)
         graphics.Dispose()
         Dim stream As New MemoryStream
         converted.Save(stream, ImageFormat.Bmp)
@@ -53,7 +54,7 @@ Public NotInheritable Class ImageMatcher
         _templateImage = image
         Dim converted As New Bitmap(image.Width, image.Height, PixelFormat.Format24bppRgb)
         Dim graphics As Graphics = Graphics.FromImage(converted)
-        graphics.DrawImageUnscaled(image, 0, 0)
+        graphics.DrawImage(image, 0, 0, image.Width, image.Height)
         graphics.Dispose()
         Dim stream As New MemoryStream
         converted.Save(stream, ImageFormat.Bmp)

@@ -186,6 +186,7 @@ Partial Public NotInheritable Class DialogLauncher
     Public Shared Sub ShowNotFoundDialog()
         Dim notFoundDialog As New BonusMiner.frmMsgBoxNotFound()
         AppHost.MainForm.Invoke(New MethodInvoker(Sub() notFoundDialog.ShowDialog()))
+        notFoundDialog.Dispose()
     End Sub
 
     ''' <summary>
@@ -195,6 +196,7 @@ Partial Public NotInheritable Class DialogLauncher
     Public Shared Function ShowMessageDialog(ByVal TitleName As String, ByVal TextBody As String, ByVal Icon As DialogIcon, ByVal Buttons As DialogButtons) As DialogOutcome
         Dim msgsumeen As New MessageDialog(TitleName, TextBody, Icon, Buttons)
         AppHost.MainForm.Invoke(New MethodInvoker(Sub() msgsumeen.ShowDialog()))
+        msgsumeen.Dispose()
         Return msgsumeen.Result
     End Function
 

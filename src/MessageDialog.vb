@@ -113,7 +113,9 @@ Partial Public NotInheritable Class MessageDialog
 #Region " Event Definitions "
     Private Sub MessageDialog_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles Me.Paint
         Dim g As Graphics = e.Graphics
-        g.FillRectangle(New SolidBrush(Color.FromArgb(50, 50, 50)), New Rectangle(0, 0, Width, Height))
+        Using backgroundBrush As New SolidBrush(Color.FromArgb(50, 50, 50))
+            g.FillRectangle(backgroundBrush, New Rectangle(0, 0, Width, Height))
+        End Using
         ' Nine-slice frame from a 20×49 bitmap. The 10×39 top corners and 10×10 bottom corners are
         ' copied as they are. One-pixel strips are stretched along the edges between them. With a
         ' height of 345, the side strips cover y 39–334 and the bottom row starts at 335.
@@ -128,7 +130,9 @@ Partial Public NotInheritable Class MessageDialog
         g.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
         ' The caption text is drawn at (7,6) with a 14-pixel font in 30%-alpha white, so it sits
         ' inside the 39-pixel top band.
-        g.DrawString(Text, New Font(StringResources.GetString(2086014302), 14, FontStyle.Regular, GraphicsUnit.Pixel), New SolidBrush(Color.FromArgb(77, 255, 255, 255)), New Point(7, 6))
+        Using captionFont As New Font(StringResources.GetString(2086014302), 14, FontStyle.Regular, GraphicsUnit.Pixel), captionBrush As New SolidBrush(Color.FromArgb(77, 255, 255, 255))
+            g.DrawString(Text, captionFont, captionBrush, New Point(7, 6))
+        End Using
     End Sub
 #End Region
 

@@ -18,10 +18,11 @@ Public NotInheritable Class PixelGrid
         Me.gridHeight = source.Height
 
         ' Redrawing into a 24bpp copy gives the parser below a fixed layout of three bytes per
-        ' pixel, whatever the source's format.
+        ' pixel, whatever the source's format. It is drawn at the source's pixel size, whatever
+        ' its resolution.
         Dim copy As Bitmap = New Bitmap(Me.gridWidth, Me.gridHeight, PixelFormat.Format24bppRgb)
         Dim graphicsCopy As Graphics = Graphics.FromImage(copy)
-        graphicsCopy.DrawImageUnscaled(source, New Point(0, 0))
+        graphicsCopy.DrawImage(source, 0, 0, Me.gridWidth, Me.gridHeight)
         graphicsCopy.Dispose()
         Dim stream As MemoryStream = New MemoryStream()
         copy.Save(stream, ImageFormat.Bmp)

@@ -79,7 +79,7 @@ Public Class ResourceArchive
         Dim headerString As String = System.Text.Encoding.UTF8.GetString(rawheader)
 
         ' Split the header string into files.
-        Dim splitHeader As String() = headerString.Split(New String() {StringResources.GetString(2086021930)}, StringSplitOptions.None)
+        Dim splitHeader As String() = headerString.Split(New String() {StringResources.GetString(2086021930)}, StringSplitOptions.RemoveEmptyEntries)
 
         ' Clear all entries
         ClearEntries()

@@ -180,7 +180,9 @@ Public NotInheritable Class RoundedIconButton : Inherits UserControl
     Private Sub ButtonPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim g As Graphics = e.Graphics
         If GetState() = ButtonState.Active Then
-            g.FillRectangle(New SolidBrush(GetBackgroundColor()), 0, 0, Me.Width, Me.Height)
+            Using backgroundBrush As New SolidBrush(GetBackgroundColor())
+                g.FillRectangle(backgroundBrush, 0, 0, Me.Width, Me.Height)
+            End Using
             ' First paint the outer corner pixels back to BackColor: at the top left, row 0 covers
             ' x 0-3, row 1 covers x 0-1, and rows 2 and 3 cover x 0 only; the other three corners
             ' mirror this.
@@ -193,19 +195,24 @@ Public NotInheritable Class RoundedIconButton : Inherits UserControl
             g.FillRectangle(cornerBrush, 0, Me.Height - &H2, 2, &H1) : g.FillRectangle(cornerBrush, 0, Me.Height - &H1, 4, 1)
             g.FillRectangle(cornerBrush, Me.Width - &H1, Me.Height - &H4, &H1, &H1) : g.FillRectangle(cornerBrush, Me.Width - &H1, Me.Height - 3, 1, 1)
             g.FillRectangle(cornerBrush, Me.Width - 2, Me.Height - 2, 2, &H1) : g.FillRectangle(cornerBrush, Me.Width - &H4, Me.Height - &H1, 4, 1)
+            cornerBrush.Dispose()
             ' Then blend the highlight color into each corner pixel at the table's alpha; for
             ' example, row 0, column 1 on a 100-pixel-wide button paints x=1 and x=98 (100-1-1),
             ' on both the top row y=0 and the bottom row y=Height-1.
             For row As Integer = 0 To 3
                 For column As Integer = 0 To 3
-                    g.FillRectangle(New SolidBrush(Color.FromArgb(cornerAlpha(row, column), GetBackgroundColor())), column, row, 1, 1)
-                    g.FillRectangle(New SolidBrush(Color.FromArgb(cornerAlpha(row, column), GetBackgroundColor())), Me.Width - &H1 - column, row, 1, 1)
-                    g.FillRectangle(New SolidBrush(Color.FromArgb(cornerAlpha(row, column), GetBackgroundColor())), column, Me.Height - &H1 - row, 1, 1)
-                    g.FillRectangle(New SolidBrush(Color.FromArgb(cornerAlpha(row, column), GetBackgroundColor())), Me.Width - &H1 - column, Me.Height - &H1 - row, 1, 1)
+                    Using blendBrush As New SolidBrush(Color.FromArgb(cornerAlpha(row, column), GetBackgroundColor()))
+                        g.FillRectangle(blendBrush, column, row, 1, 1)
+                        g.FillRectangle(blendBrush, Me.Width - &H1 - column, row, 1, 1)
+                        g.FillRectangle(blendBrush, column, Me.Height - &H1 - row, 1, 1)
+                        g.FillRectangle(blendBrush, Me.Width - &H1 - column, Me.Height - &H1 - row, 1, 1)
+                    End Using
                 Next
             Next
         Else
-            g.FillRectangle(New SolidBrush(BackColor), 0, 0, Me.Width, Me.Height)
+            Using backgroundBrush As New SolidBrush(BackColor)
+                g.FillRectangle(backgroundBrush, 0, 0, Me.Width, Me.Height)
+            End Using
         End If
         ' The icon sits at (3,3) at its own size, and the text starts at x=31, so an icon wider
         ' than 28 pixels runs under the label.
@@ -213,7 +220,9 @@ Public NotInheritable Class RoundedIconButton : Inherits UserControl
         If GetState() = ButtonState.Disabled Then
             ' Covers the icon with BackColor at alpha 230 of 255, leaving about a tenth of it
             ' visible.
-            g.FillRectangle(New SolidBrush(Color.FromArgb(&HE6, BackColor)), 3, 3, GetIcon().Width, GetIcon().Height)
+            Using coverBrush As New SolidBrush(Color.FromArgb(&HE6, BackColor))
+                g.FillRectangle(coverBrush, 3, 3, GetIcon().Width, GetIcon().Height)
+            End Using
         End If
         g.TextRenderingHint = System.Drawing.Text.TextRenderingHint.SystemDefault
         Dim textBrush As SolidBrush
@@ -223,7 +232,10 @@ Public NotInheritable Class RoundedIconButton : Inherits UserControl
         Else
             textBrush = New SolidBrush(GetTextColor())
         End If
-        g.DrawString(GetText(), New Font(FontFamily.GenericSansSerif, 11.0!, FontStyle.Regular, GraphicsUnit.Pixel), textBrush, 31.0!, 4.0!)
+        Using textFont As New Font(FontFamily.GenericSansSerif, 11.0!, FontStyle.Regular, GraphicsUnit.Pixel)
+            g.DrawString(GetText(), textFont, textBrush, 31.0!, 4.0!)
+        End Using
+        textBrush.Dispose()
     End Sub
     Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
         ' Each listed message returns without reaching MyBase.WndProc, so the control never

@@ -241,8 +241,10 @@ Public Class ScrollingTextBox
     ''' blended pixels sit on the cut-out corners.
     ''' </summary>
     Private Sub RenderEvent(ByVal g As Graphics)
-        g.FillRectangle(New SolidBrush(GetBackColor()), 0, 0, Width, Height)
-        g.DrawRectangle(New Pen(GetBorderColor(), 1), 0, 0, Width - 1, Height - 1)
+        Using backBrush As New SolidBrush(GetBackColor()), borderPen As New Pen(GetBorderColor(), 1)
+            g.FillRectangle(backBrush, 0, 0, Width, Height)
+            g.DrawRectangle(borderPen, 0, 0, Width - 1, Height - 1)
+        End Using
         Dim cornerBrush As New SolidBrush(BackColor)
         g.FillRectangle(cornerBrush, 0, 0, 4, 1)
         g.FillRectangle(cornerBrush, 0, 1, 2, 1)
@@ -261,13 +263,16 @@ Public Class ScrollingTextBox
         g.FillRectangle(cornerBrush, Width - 1, Height - 3, 1, 1)
         g.FillRectangle(cornerBrush, Width - 2, Height - 2, 2, 1)
         g.FillRectangle(cornerBrush, Width - 4, Height - 1, 4, 1)
+        cornerBrush.Dispose()
 
         For i As Integer = 0 To 3
             For ii As Integer = 0 To 3
-                g.FillRectangle(New SolidBrush(Color.FromArgb(Borderes_Matrix(i, ii), GetBorderColor())), ii, i, 1, 1)
-                g.FillRectangle(New SolidBrush(Color.FromArgb(Borderes_Matrix(i, ii), GetBorderColor())), Width - 1 - ii, i, 1, 1)
-                g.FillRectangle(New SolidBrush(Color.FromArgb(Borderes_Matrix(i, ii), GetBorderColor())), ii, Height - 1 - i, 1, 1)
-                g.FillRectangle(New SolidBrush(Color.FromArgb(Borderes_Matrix(i, ii), GetBorderColor())), Width - 1 - ii, Height - 1 - i, 1, 1)
+                Using blendBrush As New SolidBrush(Color.FromArgb(Borderes_Matrix(i, ii), GetBorderColor()))
+                    g.FillRectangle(blendBrush, ii, i, 1, 1)
+                    g.FillRectangle(blendBrush, Width - 1 - ii, i, 1, 1)
+                    g.FillRectangle(blendBrush, ii, Height - 1 - i, 1, 1)
+                    g.FillRectangle(blendBrush, Width - 1 - ii, Height - 1 - i, 1, 1)
+                End Using
             Next
         Next
     End Sub

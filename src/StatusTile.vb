@@ -218,7 +218,9 @@ Imports System.ComponentModel
         ' The whole area gets the state colour first; the next sixteen fills repaint the pixels
         ' outside the rounded outline with BackColor, a staircase of 4, 2, 1 and 1 pixels per
         ' corner.
-        g.FillRectangle(New SolidBrush(fillColor), 0, 0, Me.Width, Me.Height)
+        Using fillBrush As New SolidBrush(fillColor)
+            g.FillRectangle(fillBrush, 0, 0, Me.Width, Me.Height)
+        End Using
         cornerBrush = New SolidBrush(BackColor)
 
         g.FillRectangle(cornerBrush, 0, 0, 4, 1)
@@ -237,48 +239,46 @@ Imports System.ComponentModel
         g.FillRectangle(cornerBrush, Me.Width - 1, Me.Height - 3, 1, 1)
         g.FillRectangle(cornerBrush, Me.Width - 2, Me.Height - 2, 2, 1)
         g.FillRectangle(cornerBrush, Me.Width - 4, Me.Height - 1, 4, 1)
+        cornerBrush.Dispose()
 
         ' Then the alpha table blends the fill colour back over those corner pixels; col counts
         ' inward from the left or right edge and row from the top or bottom, so Corners(0,0) lands
         ' on all four outermost pixels.
         For row As Integer = 0 To 3
             For col As Integer = 0 To 3
-                g.FillRectangle(New SolidBrush(Color.FromArgb(Corners(row, col), fillColor)),
-                                col, row, 1, 1)
-                g.FillRectangle(New SolidBrush(Color.FromArgb(Corners(row, col), fillColor)),
-                                Me.Width - 1 - col, row, 1, 1)
-                g.FillRectangle(New SolidBrush(Color.FromArgb(Corners(row, col), fillColor)),
-                                col, Me.Height - 1 - row, 1, 1)
-                g.FillRectangle(New SolidBrush(Color.FromArgb(Corners(row, col), fillColor)),
-                                Me.Width - 1 - col, Me.Height - 1 - row, 1, 1)
+                Using blendBrush As New SolidBrush(Color.FromArgb(Corners(row, col), fillColor))
+                    g.FillRectangle(blendBrush, col, row, 1, 1)
+                    g.FillRectangle(blendBrush, Me.Width - 1 - col, row, 1, 1)
+                    g.FillRectangle(blendBrush, col, Me.Height - 1 - row, 1, 1)
+                    g.FillRectangle(blendBrush, Me.Width - 1 - col, Me.Height - 1 - row, 1, 1)
+                End Using
             Next
         Next
 
         g.TextRenderingHint = System.Drawing.Text.TextRenderingHint.SystemDefault
+        Dim textFont As New Font(FontFamily.GenericSansSerif, 11, FontStyle.Regular, GraphicsUnit.Pixel)
+        Dim textBrush As New SolidBrush(TextColor())
+        Dim subTextBrush As New SolidBrush(SubTextColor())
         ' Title at (7,5); the row at y 18 holds a label string, the value, a second label string
         ' and the unit.
-        g.DrawString(Title(), New Font(FontFamily.GenericSansSerif, 11, FontStyle.Regular, GraphicsUnit.Pixel),
-                     New SolidBrush(TextColor()), 7, 5)
-        g.DrawString(StringResources.GetString(2086038067), New Font(FontFamily.GenericSansSerif, 11, FontStyle.Regular, GraphicsUnit.Pixel),
-                     New SolidBrush(SubTextColor()), 7, 18)
+        g.DrawString(Title(), textFont, textBrush, 7, 5)
+        g.DrawString(StringResources.GetString(2086038067), textFont, subTextBrush, 7, 18)
         ' The hidden auto-sizing label reports the rendered width of the label string so the value
         ' starts just after it, 3 pixels closer; a 40-pixel label puts the value at x 44.
         MeasureLabel.Text = StringResources.GetString(2086038067)
 
         Dim offset As Integer = MeasureLabel.Width - 3
-        g.DrawString(Value(), New Font(FontFamily.GenericSansSerif, 11, FontStyle.Regular, GraphicsUnit.Pixel),
-                     New SolidBrush(TextColor()), 7 + offset, 18)
+        g.DrawString(Value(), textFont, textBrush, 7 + offset, 18)
 
         ' The unit group starts at a fixed x of 157 whatever the value's width, and its label is
         ' measured the same way to place the unit after it.
         offset = 150
-        g.DrawString(StringResources.GetString(2086038209), New Font(FontFamily.GenericSansSerif, 11, FontStyle.Regular, GraphicsUnit.Pixel),
-                     New SolidBrush(SubTextColor()), 7 + offset, 18)
+        g.DrawString(StringResources.GetString(2086038209), textFont, subTextBrush, 7 + offset, 18)
         MeasureLabel.Text = StringResources.GetString(2086038209)
 
         offset += MeasureLabel.Width - 3
-        g.DrawString(Unit(), New Font(FontFamily.GenericSansSerif, 11, FontStyle.Regular, GraphicsUnit.Pixel),
-                     New SolidBrush(TextColor()), 7 + offset, 18)
+        g.DrawString(Unit(), textFont, textBrush, 7 + offset, 18)
+        textFont.Dispose() : textBrush.Dispose() : subTextBrush.Dispose()
     End Sub
 
     Public Sub SetGraphValues(ByVal values As Single())

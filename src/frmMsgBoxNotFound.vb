@@ -89,7 +89,9 @@ Public Class frmMsgBoxNotFound
     Private Sub HomeForm_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         With e.Graphics
 
-            .FillRectangle(New SolidBrush(Color.FromArgb(50, 50, 50)), New Rectangle(0, 0, Me.Width, Me.Height))
+            Using backgroundBrush As New SolidBrush(Color.FromArgb(50, 50, 50))
+                .FillRectangle(backgroundBrush, New Rectangle(0, 0, Me.Width, Me.Height))
+            End Using
 
             ' Draw upper-left corner of the border image to the upper-left 
             ' corner of the destination point.
@@ -121,7 +123,9 @@ Public Class frmMsgBoxNotFound
 
             .TextRenderingHint = TextRenderingHint.AntiAlias
             ' Draws the form's Text in white at alpha 77.
-            .DrawString(Text, New Font("Segoe UI", 14, FontStyle.Regular, GraphicsUnit.Pixel), New SolidBrush(Color.FromArgb(77, 255, 255, 255)), New Point(7, 6))
+            Using captionFont As New Font("Segoe UI", 14, FontStyle.Regular, GraphicsUnit.Pixel), captionBrush As New SolidBrush(Color.FromArgb(77, 255, 255, 255))
+                .DrawString(Text, captionFont, captionBrush, New Point(7, 6))
+            End Using
 
 
         End With

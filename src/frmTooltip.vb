@@ -34,7 +34,9 @@ Public Class frmTooltip
         ' The wrap width is TooltipWidth minus 46: the 6-pixel arrow strip plus 20 pixels of
         ' padding on each side. The body starts at y 39, below the title, and 13 pixels are added
         ' under it.
-        Me.Height = 39 + fntG.MeasureString(TooltipText, New Font(FontFamily.GenericSansSerif, 11, FontStyle.Regular, GraphicsUnit.Pixel), TooltipWidth - 6 - 20 - 20).Height + 13
+        Dim textFont As New Font(FontFamily.GenericSansSerif, 11, FontStyle.Regular, GraphicsUnit.Pixel)
+        Me.Height = 39 + fntG.MeasureString(TooltipText, textFont, TooltipWidth - 6 - 20 - 20).Height + 13
+        textFont.Dispose() : fntG.Dispose()
         Me.Width = TooltipWidth
         ArrowFlip = FlipToLeft
         ' Must run after the size is set, because the corner and arrow cut-outs are computed from
@@ -179,10 +181,14 @@ Public Class frmTooltip
             fntG.FillRectangle(solSolid, New Rectangle(Me.Width - 6, rStep + 10, 6, 1))
         End If
         'Text
-        fntG.DrawString(TooltipTitle, New Font(FontFamily.GenericSansSerif, 11, FontStyle.Regular, GraphicsUnit.Pixel), New SolidBrush(Color.FromArgb(120, 120, 120)), New Point(ArrowOffset + 20, 13))
+        Dim textFont As New Font(FontFamily.GenericSansSerif, 11, FontStyle.Regular, GraphicsUnit.Pixel)
+        Dim titleBrush As New SolidBrush(Color.FromArgb(120, 120, 120))
+        Dim bodyBrush As New SolidBrush(Color.FromArgb(95, 95, 95))
+        fntG.DrawString(TooltipTitle, textFont, titleBrush, New Point(ArrowOffset + 20, 13))
         ' The wrap width here matches the one measured in Prepare. The 500-pixel rectangle height
         ' limits how much body text can be drawn.
-        fntG.DrawString(TooltipText, New Font(FontFamily.GenericSansSerif, 11, FontStyle.Regular, GraphicsUnit.Pixel), New SolidBrush(Color.FromArgb(95, 95, 95)), New Rectangle(ArrowOffset + 20, 39, Me.Width - 6 - 20 - 20, 500))
+        fntG.DrawString(TooltipText, textFont, bodyBrush, New Rectangle(ArrowOffset + 20, 39, Me.Width - 6 - 20 - 20, 500))
+        brGradient.Dispose() : solSolid.Dispose() : textFont.Dispose() : titleBrush.Dispose() : bodyBrush.Dispose()
     End Sub
 
 End Class
