@@ -1,9 +1,9 @@
 ''' <summary>
-''' Draws a borderless, always-on-top frame with stepped rounded corners and a see-through middle,
-''' and shows modal dialogs on the main window's thread. Load cuts the window region to the frame
-''' shape. Shown grows the window from a 41-pixel square to targetSize while fading it toward half
-''' opacity. Paint fills the region and traces the outer and inner borders. Paint reads both colours
-''' through their getters, so each setter repaints at once.
+''' Draws a borderless, always-on-top frame with stepped rounded corners and a see-through middle.
+''' Load cuts the window region to the frame shape. Shown grows the window from a 41-pixel square
+''' to targetSize while fading it toward half opacity. Paint fills the region and traces the outer
+''' and inner borders. Paint reads both colours through their getters, so each setter repaints at
+''' once.
 ''' </summary>
 Public NotInheritable Class PopupForm
 
@@ -179,25 +179,5 @@ Public NotInheritable Class PopupForm
     End Sub
 
 #End Region
-
-End Class
-
-Partial Public NotInheritable Class DialogLauncher
-    Public Shared Sub ShowNotFoundDialog()
-        Dim notFoundDialog As New BonusMiner.frmMsgBoxNotFound()
-        AppHost.MainForm.Invoke(New MethodInvoker(Sub() notFoundDialog.ShowDialog()))
-        notFoundDialog.Dispose()
-    End Sub
-
-    ''' <summary>
-    ''' Invoke runs ShowDialog on the main form's thread and returns only after the modal dialog
-    ''' closes, so Result is already set when the return line reads it.
-    ''' </summary>
-    Public Shared Function ShowMessageDialog(ByVal TitleName As String, ByVal TextBody As String, ByVal Icon As DialogIcon, ByVal Buttons As DialogButtons) As DialogOutcome
-        Dim msgsumeen As New MessageDialog(TitleName, TextBody, Icon, Buttons)
-        AppHost.MainForm.Invoke(New MethodInvoker(Sub() msgsumeen.ShowDialog()))
-        msgsumeen.Dispose()
-        Return msgsumeen.Result
-    End Function
 
 End Class
