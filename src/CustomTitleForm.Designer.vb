@@ -27,14 +27,14 @@ Partial Class CustomTitleForm
         Me.tbClose.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.tbClose.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
         Me.tbClose.SetDrawBackground(False)
-        Me.tbClose.SetFocusedImage(ImageResources.GetBitmap28())
-        Me.tbClose.SetNormalImage(ImageResources.GetBitmap27())
-        Me.tbClose.SetHoverImage(ImageResources.GetBitmap28())
+        Me.tbClose.SetFocusedImage(ImageResources.GetCloseButtonHover())
+        Me.tbClose.SetNormalImage(ImageResources.GetCloseButton())
+        Me.tbClose.SetHoverImage(ImageResources.GetCloseButtonHover())
         Me.tbClose.Location = New System.Drawing.Point(358, 8)
         Me.tbClose.MinimumSize = New System.Drawing.Size(1, 1)
         Me.tbClose.Name = StringResources.GetString(2086017548)
-        Me.tbClose.SetPressedFocusedImage(ImageResources.GetBitmap28())
-        Me.tbClose.SetPressedImage(ImageResources.GetBitmap29())
+        Me.tbClose.SetPressedFocusedImage(ImageResources.GetCloseButtonHover())
+        Me.tbClose.SetPressedImage(ImageResources.GetCloseButtonPressed())
         Me.tbClose.Size = New System.Drawing.Size(14, 14)
         Me.tbClose.TabIndex = 74
         '
@@ -43,14 +43,14 @@ Partial Class CustomTitleForm
         Me.tbMinimize.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.tbMinimize.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
         Me.tbMinimize.SetDrawBackground(False)
-        Me.tbMinimize.SetFocusedImage(ImageResources.GetBitmap31())
-        Me.tbMinimize.SetNormalImage(ImageResources.GetBitmap30())
-        Me.tbMinimize.SetHoverImage(ImageResources.GetBitmap31())
+        Me.tbMinimize.SetFocusedImage(ImageResources.GetMinimizeButtonHover())
+        Me.tbMinimize.SetNormalImage(ImageResources.GetMinimizeButton())
+        Me.tbMinimize.SetHoverImage(ImageResources.GetMinimizeButtonHover())
         Me.tbMinimize.Location = New System.Drawing.Point(341, 8)
         Me.tbMinimize.MinimumSize = New System.Drawing.Size(1, 1)
         Me.tbMinimize.Name = StringResources.GetString(2086017538)
-        Me.tbMinimize.SetPressedFocusedImage(ImageResources.GetBitmap31())
-        Me.tbMinimize.SetPressedImage(ImageResources.GetBitmap32())
+        Me.tbMinimize.SetPressedFocusedImage(ImageResources.GetMinimizeButtonHover())
+        Me.tbMinimize.SetPressedImage(ImageResources.GetMinimizeButtonPressed())
         Me.tbMinimize.Size = New System.Drawing.Size(14, 14)
         Me.tbMinimize.TabIndex = 73
         '

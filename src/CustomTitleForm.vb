@@ -185,9 +185,9 @@ Partial Public NotInheritable Class CustomTitleForm
             ' Example: cursor in row area 3 and column area 7 gives cell (8,4), with row header
             ' (0,4) and column header (8,0). Badges are drawn 10 pixels up-left of their points,
             ' and the cell image 15 pixels.
-            g.DrawImageUnscaled(ImageResources.GetBitmap10(), pPreferencesBoxLoc(0, cYOver + 1) - New Size(10, 10))
-            g.DrawImageUnscaled(ImageResources.GetBitmap08(), pPreferencesBoxLoc(cXOver + 1, 0) - New Size(10, 10))
-            g.DrawImageUnscaled(ImageResources.GetBitmap07(), pPreferencesBoxLoc(cXOver + 1, cYOver + 1) - New Size(15, 15))
+            g.DrawImageUnscaled(ImageResources.GetColumnHeaderHighlight(), pPreferencesBoxLoc(0, cYOver + 1) - New Size(10, 10))
+            g.DrawImageUnscaled(ImageResources.GetRowLabelHighlight(), pPreferencesBoxLoc(cXOver + 1, 0) - New Size(10, 10))
+            g.DrawImageUnscaled(ImageResources.GetCellHighlight(), pPreferencesBoxLoc(cXOver + 1, cYOver + 1) - New Size(15, 15))
 
             DrawStringCustom(g, pPreferencesBoxLoc(cXOver + 1, cYOver + 1), sPreferences(cXOver + 1, cYOver + 1), ButtonState.Selected)
 
@@ -197,7 +197,7 @@ Partial Public NotInheritable Class CustomTitleForm
 
                 If pUpperLevelTD(x).Label = sPreferences(cXOver + 1, cYOver + 1) Then
 
-                    g.DrawImageUnscaled(ImageResources.GetBitmap09(), pUpperLevelTD(x).Location - New Size(10, 10))
+                    g.DrawImageUnscaled(ImageResources.GetLegendHighlight(), pUpperLevelTD(x).Location - New Size(10, 10))
                     DrawStringCustom(g, pUpperLevelTD(x).Location, pUpperLevelTD(x).Label, ButtonState.Selected)
 
                     Exit For

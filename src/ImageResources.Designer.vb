@@ -75,7 +75,7 @@ Friend Module ImageResources
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Function GetBitmap03() As System.Drawing.Bitmap
+    Friend Function GetDialogFrame() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject(StringResources.GetString(2086037119), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
@@ -107,7 +107,7 @@ Friend Module ImageResources
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Function GetBitmap07() As System.Drawing.Bitmap
+    Friend Function GetCellHighlight() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject(StringResources.GetString(2086037041), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
@@ -115,7 +115,7 @@ Friend Module ImageResources
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Function GetBitmap08() As System.Drawing.Bitmap
+    Friend Function GetRowLabelHighlight() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject(StringResources.GetString(2086037212), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
@@ -123,7 +123,7 @@ Friend Module ImageResources
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Function GetBitmap09() As System.Drawing.Bitmap
+    Friend Function GetLegendHighlight() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject(StringResources.GetString(2086037223), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
@@ -131,7 +131,7 @@ Friend Module ImageResources
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Function GetBitmap10() As System.Drawing.Bitmap
+    Friend Function GetColumnHeaderHighlight() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject(StringResources.GetString(2086037128), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
@@ -243,7 +243,7 @@ Friend Module ImageResources
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Function GetBitmap24() As System.Drawing.Bitmap
+    Friend Function GetInformationIcon() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject(StringResources.GetString(2086036914), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
@@ -251,7 +251,7 @@ Friend Module ImageResources
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Function GetBitmap25() As System.Drawing.Bitmap
+    Friend Function GetWarningIcon() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject(StringResources.GetString(2086036570), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
@@ -259,7 +259,7 @@ Friend Module ImageResources
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Function GetBitmap26() As System.Drawing.Bitmap
+    Friend Function GetErrorIcon() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject(StringResources.GetString(2086036578), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
@@ -267,7 +267,7 @@ Friend Module ImageResources
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Function GetBitmap27() As System.Drawing.Bitmap
+    Friend Function GetCloseButton() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject(StringResources.GetString(2086036489), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
@@ -275,7 +275,7 @@ Friend Module ImageResources
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Function GetBitmap28() As System.Drawing.Bitmap
+    Friend Function GetCloseButtonHover() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject(StringResources.GetString(2086036507), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
@@ -283,7 +283,7 @@ Friend Module ImageResources
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Function GetBitmap29() As System.Drawing.Bitmap
+    Friend Function GetCloseButtonPressed() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject(StringResources.GetString(2086036519), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
@@ -291,7 +291,7 @@ Friend Module ImageResources
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Function GetBitmap30() As System.Drawing.Bitmap
+    Friend Function GetMinimizeButton() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject(StringResources.GetString(2086036529), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
@@ -299,7 +299,7 @@ Friend Module ImageResources
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Function GetBitmap31() As System.Drawing.Bitmap
+    Friend Function GetMinimizeButtonHover() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject(StringResources.GetString(2086036700), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
@@ -307,7 +307,7 @@ Friend Module ImageResources
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Function GetBitmap32() As System.Drawing.Bitmap
+    Friend Function GetMinimizeButtonPressed() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject(StringResources.GetString(2086036709), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
@@ -363,7 +363,7 @@ Friend Module ImageResources
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Function GetBitmap39() As System.Drawing.Bitmap
+    Friend Function GetSearchBoxBack() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject(StringResources.GetString(2086038277), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
@@ -371,7 +371,7 @@ Friend Module ImageResources
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Function GetBitmap40() As System.Drawing.Bitmap
+    Friend Function GetSearchIcon() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject(StringResources.GetString(2086038295), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
@@ -379,7 +379,7 @@ Friend Module ImageResources
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Function GetBitmap41() As System.Drawing.Bitmap
+    Friend Function GetPickerFrame() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject(StringResources.GetString(2086038304), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function

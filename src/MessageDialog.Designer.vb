@@ -57,7 +57,7 @@ Partial Public NotInheritable Class MessageDialog
         'picIcon
         '
         Me.picIcon.BackColor = Color.FromArgb(50, 50, 50)
-        Me.picIcon.Image = ImageResources.GetBitmap24()
+        Me.picIcon.Image = ImageResources.GetInformationIcon()
         Me.picIcon.Location = New Point(15, 44)
         Me.picIcon.Name = StringResources.GetString(2086018497)
         Me.picIcon.Size = New Size(32, 32)

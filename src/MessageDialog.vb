@@ -30,9 +30,9 @@ Partial Public NotInheritable Class MessageDialog
         Me.Text = title
         lblMessage.Text = text
         Select Case icon
-            Case DialogLauncher.DialogIcon.Information : picIcon.Image = ImageResources.GetBitmap24()
-            Case DialogLauncher.DialogIcon.Warning : picIcon.Image = ImageResources.GetBitmap25()
-            Case DialogLauncher.DialogIcon.Error : picIcon.Image = ImageResources.GetBitmap26()
+            Case DialogLauncher.DialogIcon.Information : picIcon.Image = ImageResources.GetInformationIcon()
+            Case DialogLauncher.DialogIcon.Warning : picIcon.Image = ImageResources.GetWarningIcon()
+            Case DialogLauncher.DialogIcon.Error : picIcon.Image = ImageResources.GetErrorIcon()
         End Select
         Dim shown() As DialogButton
         Select Case buttons
@@ -119,14 +119,14 @@ Partial Public NotInheritable Class MessageDialog
         ' Nine-slice frame from a 20×49 bitmap. The 10×39 top corners and 10×10 bottom corners are
         ' copied as they are. One-pixel strips are stretched along the edges between them. With a
         ' height of 345, the side strips cover y 39–334 and the bottom row starts at 335.
-        g.DrawImage(ImageResources.GetBitmap03(), New Rectangle(0, 0, 10, 39), New Rectangle(0, 0, 10, 39), GraphicsUnit.Pixel)
-        g.DrawImage(ImageResources.GetBitmap03(), New Rectangle(Width - 10, 0, 10, 39), New Rectangle(10, 0, 10, 39), GraphicsUnit.Pixel)
-        g.DrawImage(ImageResources.GetBitmap03(), New Rectangle(10, 0, Width - 20, 39), New Rectangle(9, 0, 1, 39), GraphicsUnit.Pixel)
-        g.DrawImage(ImageResources.GetBitmap03(), New Rectangle(0, 39, 10, Height - 49), New Rectangle(0, 38, 10, 1), GraphicsUnit.Pixel)
-        g.DrawImage(ImageResources.GetBitmap03(), New Rectangle(Width - 10, 39, 10, Height - 49), New Rectangle(10, 38, 10, 1), GraphicsUnit.Pixel)
-        g.DrawImage(ImageResources.GetBitmap03(), New Rectangle(0, Height - 10, 10, 10), New Rectangle(0, 39, 10, 10), GraphicsUnit.Pixel)
-        g.DrawImage(ImageResources.GetBitmap03(), New Rectangle(Width - 10, Height - 10, 10, 10), New Rectangle(10, 39, 10, 10), GraphicsUnit.Pixel)
-        g.DrawImage(ImageResources.GetBitmap03(), New Rectangle(10, Height - 10, Width - 20, 10), New Rectangle(9, 39, 1, 10), GraphicsUnit.Pixel)
+        g.DrawImage(ImageResources.GetDialogFrame(), New Rectangle(0, 0, 10, 39), New Rectangle(0, 0, 10, 39), GraphicsUnit.Pixel)
+        g.DrawImage(ImageResources.GetDialogFrame(), New Rectangle(Width - 10, 0, 10, 39), New Rectangle(10, 0, 10, 39), GraphicsUnit.Pixel)
+        g.DrawImage(ImageResources.GetDialogFrame(), New Rectangle(10, 0, Width - 20, 39), New Rectangle(9, 0, 1, 39), GraphicsUnit.Pixel)
+        g.DrawImage(ImageResources.GetDialogFrame(), New Rectangle(0, 39, 10, Height - 49), New Rectangle(0, 38, 10, 1), GraphicsUnit.Pixel)
+        g.DrawImage(ImageResources.GetDialogFrame(), New Rectangle(Width - 10, 39, 10, Height - 49), New Rectangle(10, 38, 10, 1), GraphicsUnit.Pixel)
+        g.DrawImage(ImageResources.GetDialogFrame(), New Rectangle(0, Height - 10, 10, 10), New Rectangle(0, 39, 10, 10), GraphicsUnit.Pixel)
+        g.DrawImage(ImageResources.GetDialogFrame(), New Rectangle(Width - 10, Height - 10, 10, 10), New Rectangle(10, 39, 10, 10), GraphicsUnit.Pixel)
+        g.DrawImage(ImageResources.GetDialogFrame(), New Rectangle(10, Height - 10, Width - 20, 10), New Rectangle(9, 39, 1, 10), GraphicsUnit.Pixel)
         g.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
         ' The caption text is drawn at (7,6) with a 14-pixel font in 30%-alpha white, so it sits
         ' inside the 39-pixel top band.

@@ -158,7 +158,7 @@ Partial Class frmMsgBoxNotFound
         'PictureBox1
         '
         Me.PictureBox1.BackColor = System.Drawing.Color.FromArgb(CType(CType(50, Byte), Integer), CType(CType(50, Byte), Integer), CType(CType(50, Byte), Integer))
-        Me.PictureBox1.Image = ImageResources.GetBitmap24()
+        Me.PictureBox1.Image = ImageResources.GetInformationIcon()
         Me.PictureBox1.Location = New System.Drawing.Point(0, 0)
         Me.PictureBox1.Name = "PictureBox1"
         Me.PictureBox1.Size = New System.Drawing.Size(32, 32)
@@ -288,7 +288,7 @@ Partial Class frmMsgBoxNotFound
         'PictureBox2
         '
         Me.PictureBox2.BackColor = System.Drawing.Color.FromArgb(CType(CType(50, Byte), Integer), CType(CType(50, Byte), Integer), CType(CType(50, Byte), Integer))
-        Me.PictureBox2.Image = ImageResources.GetBitmap24()
+        Me.PictureBox2.Image = ImageResources.GetInformationIcon()
         Me.PictureBox2.Location = New System.Drawing.Point(0, 0)
         Me.PictureBox2.Name = "PictureBox2"
         Me.PictureBox2.Size = New System.Drawing.Size(32, 32)

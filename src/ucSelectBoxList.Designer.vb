@@ -65,13 +65,13 @@ Partial Class ucSelectBoxList
         '
         'txtSearch
         '
-        Me.txtSearch.BackImage = ImageResources.GetBitmap39()
+        Me.txtSearch.BackImage = ImageResources.GetSearchBoxBack()
         Me.txtSearch.BorderColor = System.Drawing.Color.FromArgb(CType(CType(30, Byte), Integer), CType(CType(30, Byte), Integer), CType(CType(30, Byte), Integer))
         Me.txtSearch.Location = New System.Drawing.Point(10, 10)
         Me.txtSearch.MaximumSize = New System.Drawing.Size(10000, 20)
         Me.txtSearch.MinimumSize = New System.Drawing.Size(40, 20)
         Me.txtSearch.Name = "txtSearch"
-        Me.txtSearch.IconImage = ImageResources.GetBitmap40()
+        Me.txtSearch.IconImage = ImageResources.GetSearchIcon()
         Me.txtSearch.Size = New System.Drawing.Size(165, 20)
         Me.txtSearch.BackgroundColor = System.Drawing.Color.FromArgb(CType(CType(50, Byte), Integer), CType(CType(50, Byte), Integer), CType(CType(50, Byte), Integer))
         Me.txtSearch.TabIndex = 4
