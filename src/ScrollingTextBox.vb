@@ -3,16 +3,16 @@
 ''' scrolls it by moving the RichTextBox's Top, not through its own scrollbars. The RichTextBox is
 ''' grown to its full content height, and the ItemScrollBar receives the panel height and the
 ''' content height; its value-changed event shifts the text upward. Wheel input from the control,
-''' the panel and the RichTextBox all goes through sveci, and selection changes scroll the caret end
-''' into view in 13-pixel line steps. Resize snaps the height to whole 13-pixel lines plus 12 pixels
-''' of padding, and Paint draws the background, the border and alpha-blended corners.
+''' the panel and the RichTextBox all goes through ScrollByWheel, and selection changes scroll the
+''' caret end into view in 13-pixel line steps. Resize snaps the height to whole 13-pixel lines plus
+''' 12 pixels of padding, and Paint draws the background, the border and alpha-blended corners.
 ''' </summary>
 Public Class ScrollingTextBox
     ''' <summary>
     ''' Alpha values for the 4x4 corner pixels, indexed by row from the top or bottom edge and
     ''' column from the left or right edge, mirrored onto all four corners in RenderEvent.
     ''' </summary>
-    Private Borderes_Matrix(,) As Byte = New Byte(,) {{0, 33, 170, 234}, {33, 237, 117, 21}, {170, 117, 0, 0}, {234, 21, 0, 0}}
+    Private CornerAlphas(,) As Byte = New Byte(,) {{0, 33, 170, 234}, {33, 237, 117, 21}, {170, 117, 0, 0}, {234, 21, 0, 0}}
     Private n_Backcolor As Color = Color.FromArgb(40, 40, 40)
     Private n_Bordercolor As Color = Color.FromArgb(60, 60, 60)
     Private n_ForeColor As Color = Color.FromArgb(148, 148, 148)
@@ -107,7 +107,7 @@ Public Class ScrollingTextBox
     ''' * 13 + 12 = 103. Setting Height raises Resize again, and the second pass gives 103 again, so
     ''' it settles. The 25-pixel minimum is one line plus padding.
     ''' </summary>
-    Private Sub ScrollingTextBox_Resize_(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub ScrollingTextBox_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         If Height < 25 Then
             Height = 25
         Else
@@ -143,7 +143,7 @@ Public Class ScrollingTextBox
         RTB_ContentsResized(RTB, New ContentsResizedEventArgs(New Rectangle(0, 0, RTB.Width, laidOut)))
     End Sub
 
-    Private Sub roundbox_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+    Private Sub ScrollingTextBox_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
         RTB.Focus()
     End Sub
 
@@ -155,23 +155,23 @@ Public Class ScrollingTextBox
         RTB.Focus()
     End Sub
 
-    Private Sub roundbox_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseWheel
-        sveci(e)
+    Private Sub ScrollingTextBox_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseWheel
+        ScrollByWheel(e)
     End Sub
 
     Private Sub RTB_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles RTB.MouseWheel
-        sveci(e)
+        ScrollByWheel(e)
     End Sub
 
     Private Sub Panel1_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Panel1.MouseWheel
-        sveci(e)
+        ScrollByWheel(e)
     End Sub
 
     ''' <summary>
     ''' A positive delta (wheel up) lowers the value. The result is then rounded to a multiple of
     ''' SmallChange, so with a gap of 13 a value of 20 becomes 33 and then 39.
     ''' </summary>
-    Private Sub sveci(ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub ScrollByWheel(ByVal e As System.Windows.Forms.MouseEventArgs)
         If e.Delta > 0 Then
             SB.Value -= SB.SmallChange
         Else
@@ -181,7 +181,7 @@ Public Class ScrollingTextBox
         If SB.Value <> Math.Round(SB.Value / SB.SmallChange) * SB.SmallChange Then SB.Value = CInt(Math.Round(SB.Value / SB.SmallChange) * SB.SmallChange)
     End Sub
 
-    Private Sub SB_Scroly_ValueChanged() Handles SB.ScrollChanged
+    Private Sub SB_ScrollChanged() Handles SB.ScrollChanged
         ' Moving the RichTextBox up inside Panel1 lets the panel clip away the rows above the
         ' view.
         RTB.Top = -SB.Value
@@ -197,31 +197,31 @@ Public Class ScrollingTextBox
     ''' as moving right; any other change uses the start.
     ''' </summary>
     Private Sub RTB_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RTB.SelectionChanged
-        Dim b As Integer
+        Dim movingEnd As Integer
         If RTB.SelectionStart = selstart Then
-            b = RTB.SelectionStart + RTB.SelectionLength
+            movingEnd = RTB.SelectionStart + RTB.SelectionLength
         ElseIf RTB.SelectionStart + RTB.SelectionLength = selstart + sellength Then
-            b = RTB.SelectionStart
+            movingEnd = RTB.SelectionStart
         ElseIf selstart + sellength = RTB.SelectionStart Then
-            b = RTB.SelectionStart + RTB.SelectionLength
+            movingEnd = RTB.SelectionStart + RTB.SelectionLength
         Else
-            b = RTB.SelectionStart
+            movingEnd = RTB.SelectionStart
         End If
 
-        Dim car As Integer = RTB.GetLineFromCharIndex(b)
-        Dim bottomart As Integer = CInt(Math.Round(RTB.Top / -13))
-        Dim bottomon As Integer = CInt(Math.Round(bottomart + Panel1.Height / 13 - 1))
-        If car > bottomon Then
+        Dim movingLine As Integer = RTB.GetLineFromCharIndex(movingEnd)
+        Dim firstVisibleLine As Integer = CInt(Math.Round(RTB.Top / -13))
+        Dim lastVisibleLine As Integer = CInt(Math.Round(firstVisibleLine + Panel1.Height / 13 - 1))
+        If movingLine > lastVisibleLine Then
             ' AppHost.Sleep runs only during a mouse drag, before each scroll step.
             If scrollmoving Then
                 AppHost.Sleep(100)
             End If
-            SB.Value += (car - bottomon) * 13
-        ElseIf car < bottomart Then
+            SB.Value += (movingLine - lastVisibleLine) * 13
+        ElseIf movingLine < firstVisibleLine Then
             If scrollmoving Then
                 AppHost.Sleep(100)
             End If
-            SB.Value -= (bottomart - car) * 13
+            SB.Value -= (firstVisibleLine - movingLine) * 13
         End If
         selstart = RTB.SelectionStart
         sellength = RTB.SelectionLength
@@ -265,13 +265,13 @@ Public Class ScrollingTextBox
         g.FillRectangle(cornerBrush, Width - 4, Height - 1, 4, 1)
         cornerBrush.Dispose()
 
-        For i As Integer = 0 To 3
-            For ii As Integer = 0 To 3
-                Using blendBrush As New SolidBrush(Color.FromArgb(Borderes_Matrix(i, ii), GetBorderColor()))
-                    g.FillRectangle(blendBrush, ii, i, 1, 1)
-                    g.FillRectangle(blendBrush, Width - 1 - ii, i, 1, 1)
-                    g.FillRectangle(blendBrush, ii, Height - 1 - i, 1, 1)
-                    g.FillRectangle(blendBrush, Width - 1 - ii, Height - 1 - i, 1, 1)
+        For row As Integer = 0 To 3
+            For column As Integer = 0 To 3
+                Using blendBrush As New SolidBrush(Color.FromArgb(CornerAlphas(row, column), GetBorderColor()))
+                    g.FillRectangle(blendBrush, column, row, 1, 1)
+                    g.FillRectangle(blendBrush, Width - 1 - column, row, 1, 1)
+                    g.FillRectangle(blendBrush, column, Height - 1 - row, 1, 1)
+                    g.FillRectangle(blendBrush, Width - 1 - column, Height - 1 - row, 1, 1)
                 End Using
             Next
         Next

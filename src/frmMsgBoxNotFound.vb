@@ -4,7 +4,7 @@ Imports System.Drawing.Text
 ''' Shows a borderless dark message box in two layouts: the link swaps the short panel for the
 ''' advice panel, enlarges the form to 313 pixels high and moves focus to the second OK button,
 ''' while either OK closes the form. The window shape comes from a region with stepped corners, and
-''' the frame and title are painted over a flat fill. WndProc shares the mouseInPorBar rectangle for
+''' the frame and title are painted over a flat fill. WndProc shares the captionBounds rectangle for
 ''' both dragging and double-click suppression.
 ''' </summary>
 Public Class frmMsgBoxNotFound
@@ -13,7 +13,7 @@ Public Class frmMsgBoxNotFound
     ''' Client-space rectangle that WndProc reports as caption, read by both the hit-test and the
     ''' double-click check.
     ''' </summary>
-    Private mouseInPorBar As Rectangle
+    Private captionBounds As Rectangle
 
     ''' <summary>
     ''' The designer lays the two panels side by side; the form opens with only the short panel,
@@ -25,7 +25,7 @@ Public Class frmMsgBoxNotFound
         PExtended.Visible = False
         PExtended.Location = PInitial.Location
         Me.ClientSize = New Size(PInitial.Right + PInitial.Left, PInitial.Bottom + PInitial.Top)
-        mouseInPorBar = New Rectangle(0, 0, Me.Width, PInitial.Top)
+        captionBounds = New Rectangle(0, 0, Me.Width, PInitial.Top)
     End Sub
 
     Private Sub frmMsgBoxNotFound_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
@@ -36,7 +36,7 @@ Public Class frmMsgBoxNotFound
     ''' drops 5 pixels of row 0, 3 of row 1, 2 of row 2 and 1 of rows 3 to 4, mirrored from Width
     ''' and Height elsewhere.
     ''' </summary>
-    Private Sub HomeForm_SizeChanged() Handles Me.SizeChanged
+    Private Sub frmMsgBoxNotFound_SizeChanged() Handles Me.SizeChanged
         Dim r As New Rectangle(0, 0, Width, Height)
         Dim reg As New Region(r)
 
@@ -69,14 +69,14 @@ Public Class frmMsgBoxNotFound
         If m.Msg = &HA3 Then 'Catch Doubleclick on the Window and stop it !
             ' LParam holds screen x in its low word and y in its high word, which Point(Integer)
             ' unpacks.
-            Dim lbutton As Point = Me.PointToClient(New Point(m.LParam.ToInt32))
-            If mouseInPorBar.Contains(lbutton) Then Exit Sub
+            Dim point As Point = Me.PointToClient(New Point(m.LParam.ToInt32))
+            If captionBounds.Contains(point) Then Exit Sub
         End If
         ' &H84 is WM_NCHITTEST; 2 (HTCAPTION) makes that area drag the form, 1 (HTCLIENT) covers
         ' everything else, and MyBase never sees this message.
         If m.Msg = &H84 Then
-            Dim pos As Point = Me.PointToClient(New Point(m.LParam.ToInt32))
-            If (mouseInPorBar).Contains(pos) Then
+            Dim point As Point = Me.PointToClient(New Point(m.LParam.ToInt32))
+            If captionBounds.Contains(point) Then
                 m.Result = 2
             Else
                 m.Result = 1
@@ -86,7 +86,7 @@ Public Class frmMsgBoxNotFound
         End If
     End Sub
 
-    Private Sub HomeForm_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
+    Private Sub frmMsgBoxNotFound_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         With e.Graphics
 
             Using backgroundBrush As New SolidBrush(Color.FromArgb(50, 50, 50))
@@ -95,31 +95,31 @@ Public Class frmMsgBoxNotFound
 
             ' Draw upper-left corner of the border image to the upper-left 
             ' corner of the destination point.
-            .DrawImage(ImageResources.GetBitmap03(), New Rectangle(0, 0, 10, 39), New Rectangle(0, 0, 10, 39), GraphicsUnit.Pixel)
+            .DrawImage(ImageResources.GetDialogFrame(), New Rectangle(0, 0, 10, 39), New Rectangle(0, 0, 10, 39), GraphicsUnit.Pixel)
 
             ' Draw top brder
-            .DrawImage(ImageResources.GetBitmap03(), New Rectangle(Width - 10, 0, 10, 39), New Rectangle(10, 0, 10, 39), GraphicsUnit.Pixel)
+            .DrawImage(ImageResources.GetDialogFrame(), New Rectangle(Width - 10, 0, 10, 39), New Rectangle(10, 0, 10, 39), GraphicsUnit.Pixel)
             ' Stretches the one-pixel column at source x=9 between the 10-pixel corners; a
             ' 420-wide form fills 400 pixels.
-            .DrawImage(ImageResources.GetBitmap03(), New Rectangle(10, 0, Width - 20, 39), New Rectangle(9, 0, 1, 39), GraphicsUnit.Pixel)
+            .DrawImage(ImageResources.GetDialogFrame(), New Rectangle(10, 0, Width - 20, 39), New Rectangle(9, 0, 1, 39), GraphicsUnit.Pixel)
 
             ' Draw left brder
-            .DrawImage(ImageResources.GetBitmap03(), New Rectangle(0, 39, 10, Height - 49), New Rectangle(0, 38, 10, 1), GraphicsUnit.Pixel)
+            .DrawImage(ImageResources.GetDialogFrame(), New Rectangle(0, 39, 10, Height - 49), New Rectangle(0, 38, 10, 1), GraphicsUnit.Pixel)
 
             ' Draw right brder
-            .DrawImage(ImageResources.GetBitmap03(), New Rectangle(Width - 10, 39, 10, Height - 49), New Rectangle(10, 38, 10, 1), GraphicsUnit.Pixel)
+            .DrawImage(ImageResources.GetDialogFrame(), New Rectangle(Width - 10, 39, 10, Height - 49), New Rectangle(10, 38, 10, 1), GraphicsUnit.Pixel)
 
             ' Draw lower-left corner of the border image to the lower-left 
             ' corner of the destination.
-            .DrawImage(ImageResources.GetBitmap03(), New Rectangle(0, Height - 10, 10, 10), New Rectangle(0, 39, 10, 10), GraphicsUnit.Pixel)
+            .DrawImage(ImageResources.GetDialogFrame(), New Rectangle(0, Height - 10, 10, 10), New Rectangle(0, 39, 10, 10), GraphicsUnit.Pixel)
 
             ' Draw lower-right corner of the border image to the lower-right
             ' corner of the destination.
-            .DrawImage(ImageResources.GetBitmap03(), New Rectangle(Width - 10, Height - 10, 10, 10), New Rectangle(10, 39, 10, 10), GraphicsUnit.Pixel)
+            .DrawImage(ImageResources.GetDialogFrame(), New Rectangle(Width - 10, Height - 10, 10, 10), New Rectangle(10, 39, 10, 10), GraphicsUnit.Pixel)
 
             ' Draw lower border of the source iamge to the lower border
             ' of the destination image.
-            .DrawImage(ImageResources.GetBitmap03(), New Rectangle(10, Height - 10, Width - 20, 10), New Rectangle(9, 39, 1, 10), GraphicsUnit.Pixel)
+            .DrawImage(ImageResources.GetDialogFrame(), New Rectangle(10, Height - 10, Width - 20, 10), New Rectangle(9, 39, 1, 10), GraphicsUnit.Pixel)
 
             .TextRenderingHint = TextRenderingHint.AntiAlias
             ' Draws the form's Text in white at alpha 77.

@@ -157,7 +157,7 @@ Public Class ucSelectBoxList
     Private Sub ucSelectBoxList_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         txtSearch.Width = Width - 20
         If Height > 58 Then
-            PanelView.Size = New Size(CInt(Width - 25), CInt(Height - 51))
+            PanelView.Size = New Size(Width - 25, Height - 51)
             PanelContent.Width = PanelView.Width - 5
 
             SB.Height = PanelView.Height
@@ -181,15 +181,14 @@ Public Class ucSelectBoxList
     End Sub
 
     Private Sub PanelView_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PanelView.MouseWheel
-        SB_Moveframe(e)
+        ScrollByWheel(e)
     End Sub
 
     ''' <summary>
-    ''' Despite its name, this handles the search box's wheel, so scrolling also works while the
-    ''' pointer is over the query field.
+    ''' Scrolling also works while the pointer is over the query field.
     ''' </summary>
-    Private Sub PanelContent_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txtSearch.MouseWheel
-        SB_Moveframe(e)
+    Private Sub txtSearch_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txtSearch.MouseWheel
+        ScrollByWheel(e)
     End Sub
 
     ''' <summary>
@@ -199,7 +198,7 @@ Public Class ucSelectBoxList
     ''' rounds halves to even, so 25 snaps to 20. SmallChange must be nonzero, because CInt throws
     ''' on the non-finite result.
     ''' </summary>
-    Private Sub SB_Moveframe(ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub ScrollByWheel(ByVal e As System.Windows.Forms.MouseEventArgs)
         If e.Delta > 0 Then
             SB.Value -= SB.SmallChange
         Else
@@ -263,14 +262,14 @@ Public Class ucSelectBoxList
             Next
         Next
 
-        G.DrawImage(ImageResources.GetBitmap41(), 0, 0, New Rectangle(0, 0, 10, 10), GraphicsUnit.Pixel)
-        G.DrawImage(ImageResources.GetBitmap41(), Width - 10, 0, New Rectangle(11, 0, 10, 10), GraphicsUnit.Pixel)
-        G.DrawImage(ImageResources.GetBitmap41(), 0, Height - 10, New Rectangle(0, 11, 10, 10), GraphicsUnit.Pixel)
-        G.DrawImage(ImageResources.GetBitmap41(), Width - 10, Height - 10, New Rectangle(11, 11, 10, 10), GraphicsUnit.Pixel)
-        G.DrawImage(ImageResources.GetBitmap41(), New Rectangle(10, 0, Width - 20, 4), New Rectangle(10, 0, 1, 4), GraphicsUnit.Pixel)
-        G.DrawImage(ImageResources.GetBitmap41(), New Rectangle(0, 10, 4, Height - 20), New Rectangle(0, 10, 4, 1), GraphicsUnit.Pixel)
-        G.DrawImage(ImageResources.GetBitmap41(), New Rectangle(Width - 4, 10, 4, Height - 20), New Rectangle(17, 10, 4, 1), GraphicsUnit.Pixel)
-        G.DrawImage(ImageResources.GetBitmap41(), New Rectangle(10, Height - 4, Width - 20, 4), New Rectangle(10, 17, 1, 4), GraphicsUnit.Pixel)
+        G.DrawImage(ImageResources.GetPickerFrame(), 0, 0, New Rectangle(0, 0, 10, 10), GraphicsUnit.Pixel)
+        G.DrawImage(ImageResources.GetPickerFrame(), Width - 10, 0, New Rectangle(11, 0, 10, 10), GraphicsUnit.Pixel)
+        G.DrawImage(ImageResources.GetPickerFrame(), 0, Height - 10, New Rectangle(0, 11, 10, 10), GraphicsUnit.Pixel)
+        G.DrawImage(ImageResources.GetPickerFrame(), Width - 10, Height - 10, New Rectangle(11, 11, 10, 10), GraphicsUnit.Pixel)
+        G.DrawImage(ImageResources.GetPickerFrame(), New Rectangle(10, 0, Width - 20, 4), New Rectangle(10, 0, 1, 4), GraphicsUnit.Pixel)
+        G.DrawImage(ImageResources.GetPickerFrame(), New Rectangle(0, 10, 4, Height - 20), New Rectangle(0, 10, 4, 1), GraphicsUnit.Pixel)
+        G.DrawImage(ImageResources.GetPickerFrame(), New Rectangle(Width - 4, 10, 4, Height - 20), New Rectangle(17, 10, 4, 1), GraphicsUnit.Pixel)
+        G.DrawImage(ImageResources.GetPickerFrame(), New Rectangle(10, Height - 4, Width - 20, 4), New Rectangle(10, 17, 1, 4), GraphicsUnit.Pixel)
 
         ' One-pixel separator in the search box colour at y 35, between the search row (y 10 to
         ' 30) and the item view, which starts at y 41.
