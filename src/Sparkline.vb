@@ -146,7 +146,7 @@ Partial Public NotInheritable Class Sparkline
         Dim Gfx As Graphics = Graphics.FromImage(gfxBuffer)
         Dim Font As Font
 
-        Dim FontRec As Rectangle
+        Dim plotArea As Rectangle
         Dim Culture As Globalization.CultureInfo = Globalization.CultureInfo.InvariantCulture
 
         ' The starting extremes are the opposite limits, so the first value always replaces both.
@@ -177,7 +177,7 @@ Partial Public NotInheritable Class Sparkline
                 ' "1,234.5" and 3 shows as "3.0".
                 Dim VStr As String = String.Format(Culture, "{0:#,##0.0#}", Math.Round(chartPoints(0), 2))
                 Dim Mid As Integer = Math.Round((Me.Height - 1) / 2)
-                PrintMaxValue(Gfx, 1, VStr, Mid)
+                PrintValueLabel(Gfx, 1, VStr, Mid)
 
                 Gfx.SmoothingMode = SmoothingMode.AntiAlias
                 Dim StrW As Integer = Math.Round(Gfx.MeasureString(VStr, Font).Width)
@@ -192,12 +192,12 @@ Partial Public NotInheritable Class Sparkline
                     StrTail = Math.Round(Gfx.MeasureString(VStr, Font).Width)
                     ' The plot area lies between the two labels: it runs from StrW+4 to
                     ' Width-StrTail-4 horizontally and covers Height-6 rows starting at y=3.
-                    FontRec = New Rectangle(StrW + 4, 3, Me.Width - StrW - 4 - StrTail - 4, Me.Height - 6)
-                    PrintMaxValue(Gfx, 2, VStr, Mid)
+                    plotArea = New Rectangle(StrW + 4, 3, Me.Width - StrW - 4 - StrTail - 4, Me.Height - 6)
+                    PrintValueLabel(Gfx, 2, VStr, Mid)
 
                     Gfx.SmoothingMode = SmoothingMode.AntiAlias
-                    Gfx.DrawLine(New Pen(GetLineColor(), 1), New Point(FontRec.X, Mid), New Point(FontRec.X + FontRec.Width - 1, Mid))
-                    Gfx.FillEllipse(New SolidBrush(GetLineColor()), FontRec.X + FontRec.Width - 3, Mid - 2, 4, 4)
+                    Gfx.DrawLine(New Pen(GetLineColor(), 1), New Point(plotArea.X, Mid), New Point(plotArea.X + plotArea.Width - 1, Mid))
+                    Gfx.FillEllipse(New SolidBrush(GetLineColor()), plotArea.X + plotArea.Width - 3, Mid - 2, 4, 4)
 
                 End If
 
@@ -207,8 +207,8 @@ Partial Public NotInheritable Class Sparkline
 
                 Dim VStr, VStrTop, VStrBottom As String
                 Dim Len, LenTop, LenBottom As Integer
-                Dim m, d As Single
-                Dim ChartPoi() As Point
+                Dim pixelsPerUnit, spacing As Single
+                Dim screenPoints() As Point
 
                 VStr = String.Format(Culture, "{0:#,##0.0#}", Math.Round(MaxValue, 2))
                 Len = Math.Round(Gfx.MeasureString(VStr, Font).Width)
@@ -225,35 +225,35 @@ Partial Public NotInheritable Class Sparkline
                 VStrBottom = String.Format(Culture, "{0:#,##0.0#}", Math.Round(chartPoints(chartPoints.GetUpperBound(0)), 2))
                 LenBottom = Math.Round(Gfx.MeasureString(VStrBottom, Font).Width)
 
-                FontRec = New Rectangle(LenTop + 4, 3, Me.Width - LenTop - 4 - LenBottom - 4, Me.Height - 6)
+                plotArea = New Rectangle(LenTop + 4, 3, Me.Width - LenTop - 4 - LenBottom - 4, Me.Height - 6)
 
-                ' Pixels per unit of value. For example, Height 100 gives FontRec.Height 94, and
-                ' values 10..30 give m = 93/20 = 4.65.
-                m = (FontRec.Height - 1) / (MaxValue - MinValue)      ' scale factor of chart
+                ' Pixels per unit of value. For example, Height 100 gives plotArea.Height 94, and
+                ' values 10..30 give pixelsPerUnit = 93/20 = 4.65.
+                pixelsPerUnit = (plotArea.Height - 1) / (MaxValue - MinValue)      ' scale factor of chart
                 ' Min differs from Max here, so there are at least two points and the upper bound
                 ' is never zero.
-                d = (FontRec.Width - 1) / chartPoints.GetUpperBound(0)    ' horizontal distance between points
+                spacing = (plotArea.Width - 1) / chartPoints.GetUpperBound(0)    ' horizontal distance between points
 
-                ReDim ChartPoi(chartPoints.GetUpperBound(0))
+                ReDim screenPoints(chartPoints.GetUpperBound(0))
                 For i As Integer = 0 To chartPoints.GetUpperBound(0)    ' convert value data to screen coordinates
                     ' Screen Y grows downward, so the offset is flipped. MinValue lands on the
-                    ' bottom row of FontRec and MaxValue on FontRec.Y. With the numbers above,
+                    ' bottom row of plotArea and MaxValue on plotArea.Y. With the numbers above,
                     ' value 20 gives (10*4.65-93)*-1+3 = 49.5 before the Integer conversion.
-                    ChartPoi(i).Y = ((chartPoints(i) - MinValue) * m - (FontRec.Height - 1)) * -1 + FontRec.Y
-                    ChartPoi(i).X = ((0 + (i * d)) + FontRec.X)
+                    screenPoints(i).Y = ((chartPoints(i) - MinValue) * pixelsPerUnit - (plotArea.Height - 1)) * -1 + plotArea.Y
+                    screenPoints(i).X = ((0 + (i * spacing)) + plotArea.X)
                 Next
 
-                ChartPoi(0).Y = Math.Round(ChartPoi(0).Y)
-                ChartPoi(ChartPoi.GetUpperBound(0)).Y = Math.Round(ChartPoi(ChartPoi.GetUpperBound(0)).Y)
+                screenPoints(0).Y = Math.Round(screenPoints(0).Y)
+                screenPoints(screenPoints.GetUpperBound(0)).Y = Math.Round(screenPoints(screenPoints.GetUpperBound(0)).Y)
                 Gfx.SmoothingMode = SmoothingMode.AntiAlias
-                Gfx.DrawLines(New Pen(GetLineColor(), 1.0!), ChartPoi)
-                Gfx.FillEllipse(New SolidBrush(GetLineColor()), ChartPoi(0).X - 2, ChartPoi(0).Y - 2, 4, 4)
-                Gfx.FillEllipse(New SolidBrush(GetLineColor()), ChartPoi(ChartPoi.GetUpperBound(0)).X - 2, ChartPoi(ChartPoi.GetUpperBound(0)).Y - 2, 4, 4)
+                Gfx.DrawLines(New Pen(GetLineColor(), 1.0!), screenPoints)
+                Gfx.FillEllipse(New SolidBrush(GetLineColor()), screenPoints(0).X - 2, screenPoints(0).Y - 2, 4, 4)
+                Gfx.FillEllipse(New SolidBrush(GetLineColor()), screenPoints(screenPoints.GetUpperBound(0)).X - 2, screenPoints(screenPoints.GetUpperBound(0)).Y - 2, 4, 4)
 
                 ' The end labels are drawn after the line so their pills cover it, each at its
                 ' endpoint's height.
-                PrintMaxValue(Gfx, 1, VStrTop, ChartPoi(0).Y)
-                PrintMaxValue(Gfx, 2, VStrBottom, ChartPoi(ChartPoi.GetUpperBound(0)).Y)
+                PrintValueLabel(Gfx, 1, VStrTop, screenPoints(0).Y)
+                PrintValueLabel(Gfx, 2, VStrBottom, screenPoints(screenPoints.GetUpperBound(0)).Y)
 
             End If
 
@@ -264,11 +264,11 @@ Partial Public NotInheritable Class Sparkline
     End Sub
 
     ''' <summary>
-    ''' Draws a value pill at the left edge when w is 1 and right-aligned otherwise. It erases a
+    ''' Draws a value pill at the left edge when side is 1 and right-aligned otherwise. It erases a
     ''' 13-pixel-tall box, fills it in the line colour with one pixel cut from each end of the top
     ''' and bottom rows, then writes black text.
     ''' </summary>
-    Private Sub PrintMaxValue(ByVal Gfx As Graphics, ByVal w As Integer, ByVal Text As String, ByVal y As Integer)
+    Private Sub PrintValueLabel(ByVal Gfx As Graphics, ByVal side As Integer, ByVal Text As String, ByVal y As Integer)
 
         Dim Font As Font = New Font(FontFamily.GenericSansSerif, 9, FontStyle.Regular, GraphicsUnit.Pixel)
 
@@ -285,13 +285,13 @@ Partial Public NotInheritable Class Sparkline
         End If
 
         TextWidth = Math.Round(Gfx.MeasureString(Text, Font).Width)
-        Dim l As Integer
-        If w = 1 Then l = 0 Else l = Me.Width - TextWidth
-        Gfx.FillRectangle(New SolidBrush(BackColor), l - 2, LabelY - 6, TextWidth + 4, 13)
-        Gfx.FillRectangle(New SolidBrush(GetLineColor()), l + 1, LabelY - 5, TextWidth - 2, 1)
-        Gfx.FillRectangle(New SolidBrush(GetLineColor()), l, LabelY - 4, TextWidth, 9)
-        Gfx.FillRectangle(New SolidBrush(GetLineColor()), l + 1, LabelY + 5, TextWidth - 2, 1)
-        Gfx.DrawString(Text, Font, New SolidBrush(Color.FromArgb(0, 0, 0)), l, LabelY - 6)
+        Dim labelX As Integer
+        If side = 1 Then labelX = 0 Else labelX = Me.Width - TextWidth
+        Gfx.FillRectangle(New SolidBrush(BackColor), labelX - 2, LabelY - 6, TextWidth + 4, 13)
+        Gfx.FillRectangle(New SolidBrush(GetLineColor()), labelX + 1, LabelY - 5, TextWidth - 2, 1)
+        Gfx.FillRectangle(New SolidBrush(GetLineColor()), labelX, LabelY - 4, TextWidth, 9)
+        Gfx.FillRectangle(New SolidBrush(GetLineColor()), labelX + 1, LabelY + 5, TextWidth - 2, 1)
+        Gfx.DrawString(Text, Font, New SolidBrush(Color.FromArgb(0, 0, 0)), labelX, LabelY - 6)
 
     End Sub
 
@@ -314,12 +314,12 @@ Partial Public NotInheritable Class Sparkline
 
         Public Overrides ReadOnly Property SnapLines() As IList
             Get
-                Dim SnapLines2 As ArrayList = CType(MyBase.SnapLines, ArrayList)
+                Dim lines As ArrayList = CType(MyBase.SnapLines, ArrayList)
                 ' These snap lines at x=2 and x=Width-3 match the ends of the guide lines, which
                 ' span from 2 to 2+(Width-4)-1.
-                SnapLines2.Add(New SnapLine(SnapLineType.Left, 2))
-                SnapLines2.Add(New SnapLine(SnapLineType.Right, CInt(Control.Width - 3)))
-                Return SnapLines2
+                lines.Add(New SnapLine(SnapLineType.Left, 2))
+                lines.Add(New SnapLine(SnapLineType.Right, Control.Width - 3))
+                Return lines
             End Get
         End Property
 
