@@ -337,26 +337,25 @@ Partial Public NotInheritable Class LookupTable
     End Sub
 
     ''' <summary>
-    ''' Linear scan of header row 0 for an exact match, returning the column index. The argument
-    ''' named rowHeader therefore selects a column. Columns 1 to GetUpperBound(1), which is 1 to 10
-    ''' for these grids, are scanned in order. The leftmost match wins if a header repeats, and 0
-    ''' means not found, which Lookup treats as failure. Example: a rowHeader equal to the
-    ''' 2086022043 string matches Cells(0,10) after nine misses and returns 10.
+    ''' Linear scan of header row 0 for an exact match, returning the column index. Columns 1 to
+    ''' GetUpperBound(1), which is 1 to 10 for these grids, are scanned in order. The leftmost match
+    ''' wins if a header repeats, and 0 means not found, which Lookup treats as failure. Example: a
+    ''' columnHeader equal to the 2086022043 string matches Cells(0,10) after nine misses and
+    ''' returns 10.
     ''' </summary>
-    Private Function FindColumnIndex(ByVal rowHeader As String) As Integer
+    Private Function FindColumnIndex(ByVal columnHeader As String) As Integer
         ' Starting at 1 skips the blank corner cell and the label column, which is what lets index
         ' 0 double as the not-found result.
-        Dim num1 As Integer = 1
+        Dim index As Integer = 1
         ' The upper bound is read on each call, so the scan follows whatever array Cells holds
         ' now. For an empty Cells it is -1, and the loop body never runs.
-        Dim num2 As Integer = Me.Cells.GetUpperBound(1)
-        Dim index As Integer = num1
+        Dim lastColumn As Integer = Me.Cells.GetUpperBound(1)
         ' The loop is inclusive of the upper bound, so the last header column, index 10, is
         ' tested.
-        Do While index <= num2
+        Do While index <= lastColumn
             ' Visual Basic string = compares by value, not by reference. A Nothing argument is
             ' treated as String.Empty by this comparison.
-            If Me.Cells(0, index) = rowHeader Then
+            If Me.Cells(0, index) = columnHeader Then
                 Return index
             End If
             index += 1
@@ -367,22 +366,20 @@ Partial Public NotInheritable Class LookupTable
     End Function
 
     ''' <summary>
-    ''' Mirror of FindColumnIndex over column 0, returning a row index, so the argument named
-    ''' colHeader selects a row. Rows 1 to 35 are scanned for these grids, and the topmost match
-    ''' wins. Example: the 2086021496 string matches Cells(35,0) and returns 35. Lookup's Select
-    ''' Case sends the 2086021544 string to that same label.
+    ''' Mirror of FindColumnIndex over column 0, returning a row index. Rows 1 to 35 are scanned for
+    ''' these grids, and the topmost match wins. Example: the 2086021496 string matches Cells(35,0)
+    ''' and returns 35. Lookup's Select Case sends the 2086021544 string to that same label.
     ''' </summary>
-    Private Function FindRowIndex(ByVal colHeader As String) As Integer
-        Dim num1 As Integer = 1
+    Private Function FindRowIndex(ByVal rowLabel As String) As Integer
+        Dim index As Integer = 1
         ' Dimension 0 counts rows: the bound is 35 here and -1 for an empty Cells, in which case
         ' the loop never runs.
-        Dim num2 As Integer = Me.Cells.GetUpperBound(0)
-        Dim index As Integer = num1
+        Dim lastRow As Integer = Me.Cells.GetUpperBound(0)
         ' Inclusive of the bound, so the last label row, 35, is tested.
-        Do While index <= num2
+        Do While index <= lastRow
             ' Compares by value like the header search, so a label must match exactly, including
             ' any separator text produced by Lookup's halving step.
-            If Me.Cells(index, 0) = colHeader Then
+            If Me.Cells(index, 0) = rowLabel Then
                 Return index
             End If
             index += 1
@@ -392,87 +389,87 @@ Partial Public NotInheritable Class LookupTable
     End Function
 
     ''' <summary>
-    ''' Returns one cell code in three stages. First it normalises the inputs: a rowHeader alias,
-    ''' nine colHeader aliases, and halving of even numbers when sameX is True. Then it runs the two
+    ''' Returns one cell code in three stages. First it normalises the inputs: a columnHeader alias,
+    ''' nine rowLabel aliases, and halving of even numbers when sameX is True. Then it runs the two
     ''' header searches. Finally it rewrites the found code according to otherX and borderY. If
     ''' either search fails, it returns the 2086020356 string at once and skips the rewrites. A
     ''' successful call can return only 2086022035, 2086022059, 2086021709, 2086021788 or
     ''' 2086021148. Both arguments are reassigned only as local ByVal copies.
     ''' </summary>
-    Public Function Lookup(ByVal rowHeader As String, ByVal colHeader As String, ByVal sameX As Boolean, ByVal borderY As Boolean, ByVal otherX As Boolean) As String
+    Public Function Lookup(ByVal columnHeader As String, ByVal rowLabel As String, ByVal sameX As Boolean, ByVal borderY As Boolean, ByVal otherX As Boolean) As String
         ' Folds one alternative header onto the 2086022043 string, the header of column 10, so
-        ' both strings select column 10. This runs before the search; any other rowHeader is
+        ' both strings select column 10. This runs before the search; any other columnHeader is
         ' searched unchanged.
-        If rowHeader = StringResources.GetString(2086021527) Then rowHeader = StringResources.GetString(2086022043)
+        If columnHeader = StringResources.GetString(2086021527) Then columnHeader = StringResources.GetString(2086022043)
 
         ' Maps alternative row labels onto labels that exist in column 0. Select Case compares by
-        ' value and takes the first matching Case. An unmatched colHeader passes through unchanged
+        ' value and takes the first matching Case. An unmatched rowLabel passes through unchanged
         ' and is searched as given. This runs before the sameX step, so any mapped label is what
         ' gets tested for being an even integer.
-        Select Case colHeader
+        Select Case rowLabel
             ' The nine mappings land on these rows: 2086021544 → 35, 2086021565 → 18, 2086021558 →
             ' 19, 2086021195 → 20, 2086021212 → 21, 2086021201 → 22, 2086021226 → 23, 2086021247 →
             ' 24, 2086021232 → 25.
             Case StringResources.GetString(2086021544)
-                colHeader = StringResources.GetString(2086021496)
+                rowLabel = StringResources.GetString(2086021496)
             ' Rows 18 to 22, the targets of this and the next four cases, hold 2086022059 cells in
             ' every grid except industrialTable, so borderY decides their results there.
             Case StringResources.GetString(2086021565)
-                colHeader = StringResources.GetString(2086021673)
+                rowLabel = StringResources.GetString(2086021673)
             Case StringResources.GetString(2086021558)
-                colHeader = StringResources.GetString(2086021667)
+                rowLabel = StringResources.GetString(2086021667)
             Case StringResources.GetString(2086021195)
-                colHeader = StringResources.GetString(2086021685)
+                rowLabel = StringResources.GetString(2086021685)
             Case StringResources.GetString(2086021212)
-                colHeader = StringResources.GetString(2086021839)
+                rowLabel = StringResources.GetString(2086021839)
             Case StringResources.GetString(2086021201)
-                colHeader = StringResources.GetString(2086021825)
-            ' Row 23 is the only row with 2086021869 cells, so a colHeader that arrives as the
+                rowLabel = StringResources.GetString(2086021825)
+            ' Row 23 is the only row with 2086021869 cells, so a rowLabel that arrives as the
             ' 2086021226 string makes both borderY branches of the rewrite stage reachable.
             Case StringResources.GetString(2086021226)
-                colHeader = StringResources.GetString(2086021851)
+                rowLabel = StringResources.GetString(2086021851)
             ' Rows 24 and 25, the targets of this and the next case, hold 2086021709 in every cell
             ' of all five grids. Their results therefore never depend on the flags.
             Case StringResources.GetString(2086021247)
-                colHeader = StringResources.GetString(2086021860)
+                rowLabel = StringResources.GetString(2086021860)
             Case StringResources.GetString(2086021232)
-                colHeader = StringResources.GetString(2086021886)
+                rowLabel = StringResources.GetString(2086021886)
         End Select
 
         ' Receives the parsed number. It stays 0 when sameX is False or parsing fails, but it is
         ' read only inside the branch where parsing succeeded.
-        Dim convType As Integer
+        Dim number As Integer
         ' AndAlso means parsing is attempted only when sameX is True. NumberStyles.Integer accepts
         ' leading and trailing whitespace and a leading sign, but no decimal point or group
         ' separator. A fresh NumberFormatInfo supplies culture-independent symbols, so " 8" and
         ' "-6" parse while "8.0" and "1,000" do not. Text outside the Integer range fails to parse
-        ' and leaves colHeader unchanged.
-        If sameX AndAlso Integer.TryParse(colHeader, NumberStyles.Integer, New NumberFormatInfo, convType) Then
+        ' and leaves rowLabel unchanged.
+        If sameX AndAlso Integer.TryParse(rowLabel, NumberStyles.Integer, New NumberFormatInfo, number) Then
             ' Only even numbers are rewritten; odd ones such as "7" keep their text and go to the
             ' search as is. Mod yields 0 for negative even values (-6 Mod 2 = 0) and for 0 itself,
             ' so both take this branch.
-            If convType Mod 2 = 0 Then
+            If number Mod 2 = 0 Then
                 ' Builds the text half, then the 2086021124 string, then half again. In Visual
-                ' Basic, / is floating division, so convType / 2 is a Double; for an even convType
+                ' Basic, / is floating division, so number / 2 is a Double; for an even number
                 ' it is a whole number and prints with no decimal part. Example: "8" becomes 4.0,
                 ' which gives "4" + separator + "4"; "-6" gives "-3" + separator + "-3"; "0" gives
                 ' "0" + separator + "0". The result must equal a column-0 label exactly, or the
                 ' row search returns 0.
-                colHeader = (convType / 2).ToString + StringResources.GetString(2086021124) + (convType / 2).ToString
+                rowLabel = (number / 2).ToString + StringResources.GetString(2086021124) + (number / 2).ToString
             End If
         End If
 
-        ' The normalised rowHeader is searched in header row 0, so this yields a column index. The
+        ' The normalised columnHeader is searched in header row 0, so this yields a column index. The
         ' column is checked first and returns early, so FindRowIndex never runs for an unknown
         ' column.
-        Dim colIndex As Integer = Me.FindColumnIndex(rowHeader)
+        Dim colIndex As Integer = Me.FindColumnIndex(columnHeader)
         ' The 2086020356 string is the only failure result for both searches. A caller cannot tell
         ' from it which argument failed to match.
         If colIndex = 0 Then Return StringResources.GetString(2086020356)
 
-        ' colHeader, after aliasing and optional halving, is searched among the labels in column
+        ' rowLabel, after aliasing and optional halving, is searched among the labels in column
         ' 0.
-        Dim rowIndex As Integer = Me.FindRowIndex(colHeader)
+        Dim rowIndex As Integer = Me.FindRowIndex(rowLabel)
         ' Same failure code as the column check, returned before any cell is read.
         If rowIndex = 0 Then Return StringResources.GetString(2086020356)
 
