@@ -3,7 +3,7 @@ Imports System.Drawing.Text
 Partial Public NotInheritable Class CustomTitleForm
 
     ''' <summary>
-    ''' Pairs a preference label with the point where its top-level tag is drawn. Paint finds an
+    ''' Pairs a legend label with the point where its legend tag is drawn. Paint finds an
     ''' entry by comparing Label with the hovered cell's text.
     ''' </summary>
     Public Structure LabeledPoint
@@ -19,21 +19,21 @@ Partial Public NotInheritable Class CustomTitleForm
     ''' </summary>
     Private mouseRect As Rectangle
     ''' <summary>
-    ''' sPreferences and pPreferencesBoxLoc share one indexing: index 0 in either dimension holds
+    ''' cellCodes and cellLocations share one indexing: index 0 in either dimension holds
     ''' header entries and cells start at 1, so hover indices are used plus one.
     ''' </summary>
-    Private sPreferences(,) As String
-    Private pPreferencesBoxLoc(,) As Point
-    Private pUpperLevelTD() As LabeledPoint
-    Private bmpBackgroundPreferences As Bitmap
+    Private cellCodes(,) As String
+    Private cellLocations(,) As Point
+    Private legendTags() As LabeledPoint
+    Private backgroundBitmap As Bitmap
     Private xOver As Integer
     Private yOver As Integer
     ''' <summary>
     ''' Dealer-card column hit-test areas, of which the mouse handler scans the first 10, while the
     ''' player-hand row array below is scanned for 35. Both arrays must be at least that long.
     ''' </summary>
-    Private oPreferencesTextRects() As Rectangle
-    Private oPreferencesRects() As Rectangle
+    Private columnHitAreas() As Rectangle
+    Private rowHitAreas() As Rectangle
     ''' <summary>
     ''' Hovered row and column, where -1 means none. A cell is highlighted only when both are 0 or
     ''' more.
@@ -47,7 +47,7 @@ Partial Public NotInheritable Class CustomTitleForm
 
 #End Region
 
-#Region "Preferences Menu Functions"
+#Region "Chart Functions"
 
     ''' <summary>
     ''' Builds the chart for table: one 19 by 11 tag per cell on a 30 by 13 pixel grid, with the
@@ -57,38 +57,38 @@ Partial Public NotInheritable Class CustomTitleForm
     Public Sub New(ByVal table As LookupTable)
         InitializeComponent()
 
-        sPreferences = table.Cells
-        Dim lastRow As Integer = sPreferences.GetUpperBound(0)
-        Dim lastColumn As Integer = sPreferences.GetUpperBound(1)
-        ReDim pPreferencesBoxLoc(lastRow, lastColumn)
+        cellCodes = table.Cells
+        Dim lastRow As Integer = cellCodes.GetUpperBound(0)
+        Dim lastColumn As Integer = cellCodes.GetUpperBound(1)
+        ReDim cellLocations(lastRow, lastColumn)
         For x As Integer = 0 To lastRow
             For y As Integer = 0 To lastColumn
-                pPreferencesBoxLoc(x, y) = New Point(30 + y * 30, 36 + x * 13)
+                cellLocations(x, y) = New Point(30 + y * 30, 36 + x * 13)
             Next
         Next
 
         ' Hit areas fill the grid without gaps: one full-height strip per dealer-card column and
         ' one full-width strip per player-hand row.
-        Dim gridLeft As Integer = pPreferencesBoxLoc(1, 1).X - 5, gridTop As Integer = pPreferencesBoxLoc(1, 1).Y - 1
-        ReDim oPreferencesTextRects(lastColumn - 1)
+        Dim gridLeft As Integer = cellLocations(1, 1).X - 5, gridTop As Integer = cellLocations(1, 1).Y - 1
+        ReDim columnHitAreas(lastColumn - 1)
         For y As Integer = 1 To lastColumn
-            oPreferencesTextRects(y - 1) = New Rectangle(pPreferencesBoxLoc(1, y).X - 5, gridTop, 30, lastRow * 13)
+            columnHitAreas(y - 1) = New Rectangle(cellLocations(1, y).X - 5, gridTop, 30, lastRow * 13)
         Next
-        ReDim oPreferencesRects(lastRow - 1)
+        ReDim rowHitAreas(lastRow - 1)
         For x As Integer = 1 To lastRow
-            oPreferencesRects(x - 1) = New Rectangle(gridLeft, pPreferencesBoxLoc(x, 1).Y - 1, lastColumn * 30, 13)
+            rowHitAreas(x - 1) = New Rectangle(gridLeft, cellLocations(x, 1).Y - 1, lastColumn * 30, 13)
         Next
 
         Dim codes As New List(Of String)
         For x As Integer = 1 To lastRow
             For y As Integer = 1 To lastColumn
-                If Not codes.Contains(sPreferences(x, y)) Then codes.Add(sPreferences(x, y))
+                If Not codes.Contains(cellCodes(x, y)) Then codes.Add(cellCodes(x, y))
             Next
         Next
-        ReDim pUpperLevelTD(codes.Count - 1)
+        ReDim legendTags(codes.Count - 1)
         For index As Integer = 0 To codes.Count - 1
-            pUpperLevelTD(index).Label = codes(index)
-            pUpperLevelTD(index).Location = New Point(30 + index * 30, 36 + (lastRow + 2) * 13)
+            legendTags(index).Label = codes(index)
+            legendTags(index).Location = New Point(30 + index * 30, 36 + (lastRow + 2) * 13)
         Next
 
         sfFormat = New StringFormat With {.Alignment = StringAlignment.Center, .LineAlignment = StringAlignment.Center}
@@ -98,16 +98,16 @@ Partial Public NotInheritable Class CustomTitleForm
         cYOver = -1
         CreateTheRegion()
 
-        bmpBackgroundPreferences = New Bitmap(Me.Width, Me.Height)
-        Dim g As Graphics = Graphics.FromImage(bmpBackgroundPreferences)
+        backgroundBitmap = New Bitmap(Me.Width, Me.Height)
+        Dim g As Graphics = Graphics.FromImage(backgroundBitmap)
         g.Clear(Me.BackColor)
         For x As Integer = 0 To lastRow
             For y As Integer = 0 To lastColumn
-                If x > 0 Or y > 0 Then DrawStringCustom(g, pPreferencesBoxLoc(x, y), sPreferences(x, y), ButtonState.Normal)
+                If x > 0 Or y > 0 Then DrawStringCustom(g, cellLocations(x, y), cellCodes(x, y), ButtonState.Normal)
             Next
         Next
-        For index As Integer = 0 To pUpperLevelTD.GetUpperBound(0)
-            DrawStringCustom(g, pUpperLevelTD(index).Location, pUpperLevelTD(index).Label, ButtonState.Normal)
+        For index As Integer = 0 To legendTags.GetUpperBound(0)
+            DrawStringCustom(g, legendTags(index).Location, legendTags(index).Label, ButtonState.Normal)
         Next
         g.Dispose()
     End Sub
@@ -177,28 +177,28 @@ Partial Public NotInheritable Class CustomTitleForm
 
     End Sub
 
-    Private Sub PreferencesDraw(ByVal s As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
+    Private Sub PaintChart(ByVal s As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
 
         Dim g As Graphics = e.Graphics
-        g.DrawImageUnscaled(bmpBackgroundPreferences, New Point(0, 0))
+        g.DrawImageUnscaled(backgroundBitmap, New Point(0, 0))
         If Not cYOver = -1 And Not cXOver = -1 Then
             ' Example: cursor in row area 3 and column area 7 gives cell (8,4), with row header
             ' (0,4) and column header (8,0). Badges are drawn 10 pixels up-left of their points,
             ' and the cell image 15 pixels.
-            g.DrawImageUnscaled(ImageResources.GetColumnHeaderHighlight(), pPreferencesBoxLoc(0, cYOver + 1) - New Size(10, 10))
-            g.DrawImageUnscaled(ImageResources.GetRowLabelHighlight(), pPreferencesBoxLoc(cXOver + 1, 0) - New Size(10, 10))
-            g.DrawImageUnscaled(ImageResources.GetCellHighlight(), pPreferencesBoxLoc(cXOver + 1, cYOver + 1) - New Size(15, 15))
+            g.DrawImageUnscaled(ImageResources.GetColumnHeaderHighlight(), cellLocations(0, cYOver + 1) - New Size(10, 10))
+            g.DrawImageUnscaled(ImageResources.GetRowLabelHighlight(), cellLocations(cXOver + 1, 0) - New Size(10, 10))
+            g.DrawImageUnscaled(ImageResources.GetCellHighlight(), cellLocations(cXOver + 1, cYOver + 1) - New Size(15, 15))
 
-            DrawStringCustom(g, pPreferencesBoxLoc(cXOver + 1, cYOver + 1), sPreferences(cXOver + 1, cYOver + 1), ButtonState.Selected)
+            DrawStringCustom(g, cellLocations(cXOver + 1, cYOver + 1), cellCodes(cXOver + 1, cYOver + 1), ButtonState.Selected)
 
-            ' Only the first top-level tag whose label matches the hovered cell's text is
+            ' Only the first legend tag whose label matches the hovered cell's text is
             ' highlighted as well.
-            For x As Integer = 0 To UBound(pUpperLevelTD)
+            For x As Integer = 0 To UBound(legendTags)
 
-                If pUpperLevelTD(x).Label = sPreferences(cXOver + 1, cYOver + 1) Then
+                If legendTags(x).Label = cellCodes(cXOver + 1, cYOver + 1) Then
 
-                    g.DrawImageUnscaled(ImageResources.GetLegendHighlight(), pUpperLevelTD(x).Location - New Size(10, 10))
-                    DrawStringCustom(g, pUpperLevelTD(x).Location, pUpperLevelTD(x).Label, ButtonState.Selected)
+                    g.DrawImageUnscaled(ImageResources.GetLegendHighlight(), legendTags(x).Location - New Size(10, 10))
+                    DrawStringCustom(g, legendTags(x).Location, legendTags(x).Label, ButtonState.Selected)
 
                     Exit For
                 End If
@@ -208,13 +208,13 @@ Partial Public NotInheritable Class CustomTitleForm
 
     End Sub
 
-    Private Sub HighlightItemIfMouseX(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
+    Private Sub HighlightHoveredCell(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
 
         Dim oldX As Integer = cXOver, oldY As Integer = cYOver
 
         ' Each miss sets -1 until a hit exits the loop, so the index ends at the hit or at -1.
         For x As Integer = 0 To 9
-            If oPreferencesTextRects(x).Contains(e.Location) Then
+            If columnHitAreas(x).Contains(e.Location) Then
                 cYOver = x
                 Exit For
             Else
@@ -223,7 +223,7 @@ Partial Public NotInheritable Class CustomTitleForm
         Next
 
         For x As Integer = 0 To 34
-            If oPreferencesRects(x).Contains(e.Location) Then
+            If rowHitAreas(x).Contains(e.Location) Then
                 cXOver = x
                 Exit For
             Else
@@ -237,7 +237,7 @@ Partial Public NotInheritable Class CustomTitleForm
         End If
     End Sub
 
-    Private Sub OnMouseLeaveX(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.MouseLeave
+    Private Sub ClearHoveredCell(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.MouseLeave
         ' Resets only when both indices were set. A half-set pair is left as it is, and Paint
         ' ignores it anyway.
         If Not cYOver = -1 And Not cXOver = -1 Then
@@ -247,7 +247,7 @@ Partial Public NotInheritable Class CustomTitleForm
         End If
     End Sub
 
-    Private Function GetTextHssColor(ByVal Word As String, ByVal Level As ButtonState) As Color
+    Private Function GetTagColor(ByVal Word As String, ByVal Level As ButtonState) As Color
 
         Dim cColor As Color
 
@@ -294,7 +294,7 @@ Partial Public NotInheritable Class CustomTitleForm
 
         ' Fills a 19 by 11 tag box. The text is laid out in a box of the same size, lifted one
         ' pixel, so it stays within the tag.
-        Using tagBrush As New SolidBrush(GetTextHssColor(Text, sColor))
+        Using tagBrush As New SolidBrush(GetTagColor(Text, sColor))
             g.FillRectangle(tagBrush, New Rectangle(TextPoint, New Size(19, 11)))
         End Using
 
