@@ -25,7 +25,7 @@ Public NotInheritable Class RoundedIconButton : Inherits UserControl
     ''' Per-pixel alpha for one 4x4 corner, indexed (row, column) from the corner outward; Paint
     ''' mirrors it into all four corners over the highlight color.
     ''' </summary>
-    Private cornerAlpha As Byte(,) = {{&H0, &H21, &HAA, &HEA}, {&H21, &HED, &H75, &H15}, {&HAA, &H75, &H0, &H0}, {&HEA, &H15, &H0, &H0}}
+    Private cornerAlpha As Byte(,) = {{0, 33, 170, 234}, {33, 237, 117, 21}, {170, 117, 0, 0}, {234, 21, 0, 0}}
     ''' <summary>
     ''' Active draws the rounded highlight, Disabled dims the icon and text, and any other value
     ''' draws the plain fill.
@@ -42,7 +42,7 @@ Public NotInheritable Class RoundedIconButton : Inherits UserControl
     ''' Defaults to a 1x1 ARGB bitmap so Paint has an image to draw and measure before SetIcon is
     ''' called.
     ''' </summary>
-    Private iconImage As New Bitmap(&H1, &H1, PixelFormat.Format32bppArgb)
+    Private iconImage As New Bitmap(1, 1, PixelFormat.Format32bppArgb)
     ''' <summary>
     ''' Multicast delegate lists built by the Add and Remove methods below; Nothing while no handler
     ''' is registered.
@@ -187,14 +187,14 @@ Public NotInheritable Class RoundedIconButton : Inherits UserControl
             ' x 0-3, row 1 covers x 0-1, and rows 2 and 3 cover x 0 only; the other three corners
             ' mirror this.
             Dim cornerBrush As New SolidBrush(BackColor)
-            g.FillRectangle(cornerBrush, 0, 0, &H4, &H1) : g.FillRectangle(cornerBrush, 0, &H1, 2, 1)
-            g.FillRectangle(cornerBrush, 0, &H2, &H1, 1) : g.FillRectangle(cornerBrush, 0, 3, &H1, &H1)
-            g.FillRectangle(cornerBrush, Me.Width - 4, 0, &H4, &H1) : g.FillRectangle(cornerBrush, Me.Width - 2, &H1, 2, 1)
-            g.FillRectangle(cornerBrush, Me.Width - &H1, &H2, &H1, 1) : g.FillRectangle(cornerBrush, Me.Width - &H1, 3, &H1, 1)
-            g.FillRectangle(cornerBrush, 0, Me.Height - &H4, 1, 1) : g.FillRectangle(cornerBrush, 0, Me.Height - 3, &H1, &H1)
-            g.FillRectangle(cornerBrush, 0, Me.Height - &H2, 2, &H1) : g.FillRectangle(cornerBrush, 0, Me.Height - &H1, 4, 1)
-            g.FillRectangle(cornerBrush, Me.Width - &H1, Me.Height - &H4, &H1, &H1) : g.FillRectangle(cornerBrush, Me.Width - &H1, Me.Height - 3, 1, 1)
-            g.FillRectangle(cornerBrush, Me.Width - 2, Me.Height - 2, 2, &H1) : g.FillRectangle(cornerBrush, Me.Width - &H4, Me.Height - &H1, 4, 1)
+            g.FillRectangle(cornerBrush, 0, 0, 4, 1) : g.FillRectangle(cornerBrush, 0, 1, 2, 1)
+            g.FillRectangle(cornerBrush, 0, 2, 1, 1) : g.FillRectangle(cornerBrush, 0, 3, 1, 1)
+            g.FillRectangle(cornerBrush, Me.Width - 4, 0, 4, 1) : g.FillRectangle(cornerBrush, Me.Width - 2, 1, 2, 1)
+            g.FillRectangle(cornerBrush, Me.Width - 1, 2, 1, 1) : g.FillRectangle(cornerBrush, Me.Width - 1, 3, 1, 1)
+            g.FillRectangle(cornerBrush, 0, Me.Height - 4, 1, 1) : g.FillRectangle(cornerBrush, 0, Me.Height - 3, 1, 1)
+            g.FillRectangle(cornerBrush, 0, Me.Height - 2, 2, 1) : g.FillRectangle(cornerBrush, 0, Me.Height - 1, 4, 1)
+            g.FillRectangle(cornerBrush, Me.Width - 1, Me.Height - 4, 1, 1) : g.FillRectangle(cornerBrush, Me.Width - 1, Me.Height - 3, 1, 1)
+            g.FillRectangle(cornerBrush, Me.Width - 2, Me.Height - 2, 2, 1) : g.FillRectangle(cornerBrush, Me.Width - 4, Me.Height - 1, 4, 1)
             cornerBrush.Dispose()
             ' Then blend the highlight color into each corner pixel at the table's alpha; for
             ' example, row 0, column 1 on a 100-pixel-wide button paints x=1 and x=98 (100-1-1),
@@ -203,9 +203,9 @@ Public NotInheritable Class RoundedIconButton : Inherits UserControl
                 For column As Integer = 0 To 3
                     Using blendBrush As New SolidBrush(Color.FromArgb(cornerAlpha(row, column), GetBackgroundColor()))
                         g.FillRectangle(blendBrush, column, row, 1, 1)
-                        g.FillRectangle(blendBrush, Me.Width - &H1 - column, row, 1, 1)
-                        g.FillRectangle(blendBrush, column, Me.Height - &H1 - row, 1, 1)
-                        g.FillRectangle(blendBrush, Me.Width - &H1 - column, Me.Height - &H1 - row, 1, 1)
+                        g.FillRectangle(blendBrush, Me.Width - 1 - column, row, 1, 1)
+                        g.FillRectangle(blendBrush, column, Me.Height - 1 - row, 1, 1)
+                        g.FillRectangle(blendBrush, Me.Width - 1 - column, Me.Height - 1 - row, 1, 1)
                     End Using
                 Next
             Next
@@ -216,11 +216,11 @@ Public NotInheritable Class RoundedIconButton : Inherits UserControl
         End If
         ' The icon sits at (3,3) at its own size, and the text starts at x=31, so an icon wider
         ' than 28 pixels runs under the label.
-        g.DrawImageUnscaled(GetIcon(), New Point(&H3, &H3))
+        g.DrawImageUnscaled(GetIcon(), New Point(3, 3))
         If GetState() = ButtonState.Disabled Then
             ' Covers the icon with BackColor at alpha 230 of 255, leaving about a tenth of it
             ' visible.
-            Using coverBrush As New SolidBrush(Color.FromArgb(&HE6, BackColor))
+            Using coverBrush As New SolidBrush(Color.FromArgb(230, BackColor))
                 g.FillRectangle(coverBrush, 3, 3, GetIcon().Width, GetIcon().Height)
             End Using
         End If
