@@ -33,23 +33,23 @@ Public NotInheritable Class PixelGrid
         ' height give bytes per row including padding. For example, a width-3 image has 9 pixel
         ' bytes padded to a stride of 12.
         Dim rowStride As Integer = CInt((data.Length - 54) / Me.gridHeight)
-        ReDim Me.pixels(((Me.gridWidth * Me.gridHeight) - 1))
-        Dim lastRow As Integer = (Me.gridHeight - 1)
-        Dim lastColumn As Integer = (Me.gridWidth - 1)
+        ReDim Me.pixels(Me.gridWidth * Me.gridHeight - 1)
+        Dim lastRow As Integer = Me.gridHeight - 1
+        Dim lastColumn As Integer = Me.gridWidth - 1
         ' BMP rows are stored bottom-up, so the offset starts past the last stored row and steps
         ' back one stride per image row. 51 is 54 minus the 3 added before each read.
-        Dim rowOffset As Integer = (51 + (rowStride * Me.gridHeight))
+        Dim rowOffset As Integer = 51 + rowStride * Me.gridHeight
         Dim row As Integer = 0
-        Do While (row <= lastRow)
+        Do While row <= lastRow
             rowOffset -= rowStride
             Dim position As Integer = rowOffset
-            Dim rowStart As Integer = (row * Me.gridWidth)
+            Dim rowStart As Integer = row * Me.gridWidth
             Dim column As Integer = 0
-            Do While (column <= lastColumn)
-                position = (position + 3)
+            Do While column <= lastColumn
+                position += 3
                 ' The stored bytes are blue, green, red, so they are reordered into the red,
                 ' green, blue order that FromArgb takes.
-                Me.pixels((rowStart + column)) = Color.FromArgb(CInt(data((position + 2))), CInt(data((position + 1))), CInt(data(position)))
+                Me.pixels(rowStart + column) = Color.FromArgb(data(position + 2), data(position + 1), data(position))
                 column += 1
             Loop
             row += 1
@@ -77,7 +77,7 @@ Public NotInheritable Class PixelGrid
     End Sub
 
     Public Function GetPixel(ByVal x As Integer, ByVal y As Integer) As Color
-        Return Me.pixels(((y * Me.gridWidth) + x))
+        Return Me.pixels(y * Me.gridWidth + x)
     End Function
 
     Public Sub ClearPixels()

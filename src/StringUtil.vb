@@ -21,10 +21,8 @@ Public NotInheritable Class StringUtil
             ' Each further pass searches from just past the previous marker. For "a[x]b[y]" with
             ' "[" and "]" and occurrence 2, startIndex goes from 2 to 6 and the result is "y".
             If (occurrence <> 1) Then
-                Dim counter As Integer
-                Dim lastOccurrence As Integer = occurrence
-                counter = 2
-                Do While (counter <= lastOccurrence)
+                Dim counter As Integer = 2
+                Do While counter <= occurrence
                     startIndex = (source.IndexOf(startMarker, startIndex) + startMarker.Length)
                     ' Checked on every pass: a later search from the not-found index would start
                     ' over near the beginning and find an earlier marker again.
@@ -102,25 +100,24 @@ Public NotInheritable Class StringUtil
             Return text
         End If
         result = String.Empty
-        Dim lastGroup As Integer = (groupCount - 1)
+        Dim lastGroup As Integer = groupCount - 1
         Dim index As Integer = 0
-        Do While (index <= lastGroup)
+        Do While index <= lastGroup
             ' Each full group gets a separator, and the remainder, always 1 to groupSize
             ' characters, is appended below without one.
-            result = (result & (text.Substring(((index * groupSize)), groupSize) & separator))
+            result &= text.Substring(index * groupSize, groupSize) & separator
             index += 1
         Loop
-        result &= text.Substring((groupCount * groupSize), (text.Length - (groupCount * groupSize)))
+        result &= text.Substring(groupCount * groupSize, text.Length - groupCount * groupSize)
         Return result
     End Function
 
     Public Shared Function KeepOnlyCharacters(ByVal text As String, ByVal allowed As String) As String
         Dim chars As Char() = text.ToCharArray
-        Dim firstIndex As Integer = 0
         Dim result As String
         Dim lastIndex As Integer = chars.GetUpperBound(0)
-        Dim index As Integer = firstIndex
-        Do While (index <= lastIndex)
+        Dim index As Integer = 0
+        Do While index <= lastIndex
             ' Each character is tested as a one-character string against allowed, and rejected
             ' ones are overwritten with ChrW(0) so positions stay fixed during the scan.
             If Not allowed.Contains(CStr(chars(index))) Then
