@@ -459,8 +459,8 @@ Partial Public NotInheritable Class LookupTable
             End If
         End If
 
-        ' The normalised columnHeader is searched in header row 0, so this yields a column index. The
-        ' column is checked first and returns early, so FindRowIndex never runs for an unknown
+        ' The normalised columnHeader is searched in header row 0, so this yields a column index.
+        ' The column is checked first and returns early, so FindRowIndex never runs for an unknown
         ' column.
         Dim colIndex As Integer = Me.FindColumnIndex(columnHeader)
         ' The 2086020356 string is the only failure result for both searches. A caller cannot tell
